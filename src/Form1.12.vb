@@ -3,7 +3,6 @@ Imports System.Speech.Recognition
 Partial Public Class Form1
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Property richEditControl As DevExpress.XtraRichEdit.RichEditControl
 
 #Region "Speech Globals and Methods"
 

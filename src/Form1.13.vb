@@ -389,7 +389,7 @@ Partial Public Class Form1
                 cmdPreviousLine.Execute()
                 Me.richEditControl.ScrollToCaret()
 
-                Debug.Print("char index " & CStr(richEditControl.Document.CaretPosition.ToInt32))
+                Debug.Print("char index " & CStr(richEditControl.Document.CaretPosition.ToInt))
                 If strLocation = "start" Then
 
                     Dim cmdStartOfLine As New DevExpress.XtraRichEdit.Commands.StartOfLineCommand(Me.richEditControl)
@@ -407,7 +407,7 @@ Partial Public Class Form1
                 cmdNextLine.Execute()
                 Me.richEditControl.ScrollToCaret()
 
-                Debug.Print("char index " & CStr(richEditControl.Document.CaretPosition.ToInt32))
+                Debug.Print("char index " & CStr(richEditControl.Document.CaretPosition.ToInt))
                 If strLocation = "start" Then
 
                     Debug.Print("start of this line")
@@ -526,7 +526,7 @@ Partial Public Class Form1
         End If
         'line or page
 
-        Debug.Print("char index " & CStr(richEditControl.Document.CaretPosition.ToInt32))
+        Debug.Print("char index " & CStr(richEditControl.Document.CaretPosition.ToInt))
         ' Always returns True, whatever the target or direction.
         Return True
 

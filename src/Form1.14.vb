@@ -235,7 +235,7 @@ Partial Public Class Form1
                 If NewString2 = "that" And Not LastSpoken = "" Then
                     DidSelection = SelectTheString("goto", LastSpoken)
 
-                ElseIf Left(NewString2, 5) = "word " Or Left(NewString2, 6) = "words " Then
+                ElseIf Strings.Left(NewString2, 5) = "word " Or Strings.Left(NewString2, 6) = "words " Then
                     ' Code to handle "go to word x thru word y" - remove "go to" and only 1 x word x removed
 
                     Dim tmpStr As String

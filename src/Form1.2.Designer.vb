@@ -46,7 +46,7 @@ Partial Class Form1
         Me.ribbonControl.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemFloatingObjectOutlineWeight1, Me.RepositoryItemBorderLineStyle1, Me.RepositoryItemBorderLineWeight1, Me.RepositoryItemFontEdit1, Me.RepositoryItemRichEditFontSizeEdit1, Me.RepositoryItemZoomTrackBar1, Me.RepositoryItemTrackBar1, Me.RepositoryItemSpinEdit1, Me.RepositoryItemComboBox1, Me.RepositoryItemMRUEdit1, Me.RepositoryItemMemoEdit1, Me.RepositoryItemSpinEdit2, Me.RepositoryItemMemoEdit2, Me.RepositoryItemProgressBar1, Me.RepositoryItemLookUpEdit1, Me.RepositoryItemSearchLookUpEdit1, Me.RepositoryItemProgressBar2})
         Me.ribbonControl.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.Office2010
         Me.ribbonControl.Size = New System.Drawing.Size(1048, 144)
-        Me.ribbonControl.StatusBar = Me.ribbonStatusBar
+        Me.ribbonControl.StatusBar = Me.d
         Me.ribbonControl.Toolbar.ItemLinks.Add(Me.BarButtonItemSave)
         Me.ribbonControl.Toolbar.ItemLinks.Add(Me.UndoItem1)
         Me.ribbonControl.Toolbar.ItemLinks.Add(Me.RedoItem1)

@@ -23,40 +23,40 @@ Partial Public Class Form1
         ' A backup name is chosen only once per document. Later backups overwrite that same file
         ' until it is deleted after a save, or until a failed backup clears the name.
         If ThisInstanceBackupName = "" Then ' backup name does not exist yet
-            If Right(ThisInstanceFileName, 4) = ".rtf" Then
+            If Strings.Right(ThisInstanceFileName, 4) = ".rtf" Then
                 TempExt = ".rtf"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
-            ElseIf Right(ThisInstanceFileName, 4) = ".txt" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
+            ElseIf Strings.Right(ThisInstanceFileName, 4) = ".txt" Then
                 TempExt = ".txt"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
-            ElseIf Right(ThisInstanceFileName, 4) = ".htm" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
+            ElseIf Strings.Right(ThisInstanceFileName, 4) = ".htm" Then
                 TempExt = ".htm"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
-            ElseIf Right(ThisInstanceFileName, 5) = ".html" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
+            ElseIf Strings.Right(ThisInstanceFileName, 5) = ".html" Then
                 TempExt = ".html"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 5)
-            ElseIf Right(ThisInstanceFileName, 4) = ".mht" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 5)
+            ElseIf Strings.Right(ThisInstanceFileName, 4) = ".mht" Then
                 TempExt = ".mht"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
-            ElseIf Right(ThisInstanceFileName, 5) = ".docx" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
+            ElseIf Strings.Right(ThisInstanceFileName, 5) = ".docx" Then
                 TempExt = ".docx"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 5)
-            ElseIf Right(ThisInstanceFileName, 4) = ".odt" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 5)
+            ElseIf Strings.Right(ThisInstanceFileName, 4) = ".odt" Then
                 TempExt = ".odt"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
-            ElseIf Right(ThisInstanceFileName, 4) = ".xml" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
+            ElseIf Strings.Right(ThisInstanceFileName, 4) = ".xml" Then
                 TempExt = ".xml"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
-            ElseIf Right(ThisInstanceFileName, 5) = ".epub" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
+            ElseIf Strings.Right(ThisInstanceFileName, 5) = ".epub" Then
                 TempExt = ".epub"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 5)
-            ElseIf Right(ThisInstanceFileName, 4) = ".doc" Then
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 5)
+            ElseIf Strings.Right(ThisInstanceFileName, 4) = ".doc" Then
                 TempExt = ".doc"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 4)
             Else
                 ' An unrecognised extension falls back to a .docx backup.
                 TempExt = ".docx"
-                TempFileName = Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 5)
+                TempFileName = Strings.Left(ThisInstanceFileName, Len(ThisInstanceFileName) - 5)
             End If
             TempReturn = My.Settings.BackupNo
             ' Example: "Report.docx" with BackupNo 7 gives "Report_DWbackup_7.docx" and stores 8.
@@ -71,23 +71,23 @@ Partial Public Class Form1
             Exit Sub
         End If
         Try
-            If Right(ThisInstanceBackupName, 4) = ".rtf" Then
+            If Strings.Right(ThisInstanceBackupName, 4) = ".rtf" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.Rtf)
-            ElseIf Right(ThisInstanceBackupName, 4) = ".txt" Then
+            ElseIf Strings.Right(ThisInstanceBackupName, 4) = ".txt" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.PlainText)
-            ElseIf Right(ThisInstanceBackupName, 4) = ".htm" Or Right(ThisInstanceBackupName, 5) = ".html" Then
+            ElseIf Strings.Right(ThisInstanceBackupName, 4) = ".htm" Or Strings.Right(ThisInstanceBackupName, 5) = ".html" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.Html)
-            ElseIf Right(ThisInstanceBackupName, 4) = ".mht" Then
+            ElseIf Strings.Right(ThisInstanceBackupName, 4) = ".mht" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.Mht)
-            ElseIf Right(ThisInstanceBackupName, 5) = ".docx" Then
+            ElseIf Strings.Right(ThisInstanceBackupName, 5) = ".docx" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
-            ElseIf Right(ThisInstanceBackupName, 4) = ".odt" Then
+            ElseIf Strings.Right(ThisInstanceBackupName, 4) = ".odt" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.OpenDocument)
-            ElseIf Right(ThisInstanceBackupName, 4) = ".xml" Then
+            ElseIf Strings.Right(ThisInstanceBackupName, 4) = ".xml" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.WordML)
-            ElseIf Right(ThisInstanceBackupName, 5) = ".epub" Then
+            ElseIf Strings.Right(ThisInstanceBackupName, 5) = ".epub" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.ePub)
-            ElseIf Right(ThisInstanceBackupName, 4) = ".doc" Then
+            ElseIf Strings.Right(ThisInstanceBackupName, 4) = ".doc" Then
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.Doc)
             Else
                 richEditControl.Document.SaveDocument(FormLaunch.BackupPath & "\" & ThisInstanceBackupName, DevExpress.XtraRichEdit.DocumentFormat.Undefined)
@@ -140,23 +140,23 @@ Partial Public Class Form1
             Try
                 ' ThisInstanceFilePath is joined directly to the name, so it must end with a
                 ' backslash, as Save As stores it.
-                If Right(ThisInstanceFileName, 4) = ".rtf" Then
+                If Strings.Right(ThisInstanceFileName, 4) = ".rtf" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.Rtf)
-                ElseIf Right(ThisInstanceFileName, 4) = ".txt" Then
+                ElseIf Strings.Right(ThisInstanceFileName, 4) = ".txt" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.PlainText)
-                ElseIf Right(ThisInstanceFileName, 4) = ".htm" Or Right(ThisInstanceFileName, 5) = ".html" Then
+                ElseIf Strings.Right(ThisInstanceFileName, 4) = ".htm" Or Strings.Right(ThisInstanceFileName, 5) = ".html" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.Html)
-                ElseIf Right(ThisInstanceFileName, 4) = ".mht" Then
+                ElseIf Strings.Right(ThisInstanceFileName, 4) = ".mht" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.Mht)
-                ElseIf Right(ThisInstanceFileName, 5) = ".docx" Then
+                ElseIf Strings.Right(ThisInstanceFileName, 5) = ".docx" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
-                ElseIf Right(ThisInstanceFileName, 4) = ".odt" Then
+                ElseIf Strings.Right(ThisInstanceFileName, 4) = ".odt" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenDocument)
-                ElseIf Right(ThisInstanceFileName, 4) = ".xml" Then
+                ElseIf Strings.Right(ThisInstanceFileName, 4) = ".xml" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.WordML)
-                ElseIf Right(ThisInstanceFileName, 5) = ".epub" Then
+                ElseIf Strings.Right(ThisInstanceFileName, 5) = ".epub" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.ePub)
-                ElseIf Right(ThisInstanceFileName, 4) = ".doc" Then
+                ElseIf Strings.Right(ThisInstanceFileName, 4) = ".doc" Then
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.Doc)
                 Else
                     richEditControl.Document.SaveDocument(ThisInstanceFilePath & ThisInstanceFileName, DevExpress.XtraRichEdit.DocumentFormat.Undefined)
@@ -201,23 +201,23 @@ Partial Public Class Form1
         ' FilterIndex is 1-based and follows the order of this filter list. The index numbers used
         ' below must change if this list changes.
         SaveDialog.Filter = "Word 2007 Document|*.docx|Rich Text Format|*.rtf|Text Files|*.txt|HyperText Markup Language Format|*.htm;*.html|Web Archive, single file|*.mht|OpenDocument Text Document|*.odt|Microsoft Word Document|*.doc|Word XML Document|*.xml|Electronic Publication|*.epub"
-        If Right(ThisInstanceFileName, 5) = ".docx" Then
+        If Strings.Right(ThisInstanceFileName, 5) = ".docx" Then
             SaveDialog.FilterIndex = 1
-        ElseIf Right(ThisInstanceFileName, 4) = ".rtf" Then
+        ElseIf Strings.Right(ThisInstanceFileName, 4) = ".rtf" Then
             SaveDialog.FilterIndex = 2
-        ElseIf Right(ThisInstanceFileName, 4) = ".txt" Then
+        ElseIf Strings.Right(ThisInstanceFileName, 4) = ".txt" Then
             SaveDialog.FilterIndex = 3
-        ElseIf Right(ThisInstanceFileName, 4) = ".htm" Or Right(ThisInstanceFileName, 5) = ".html" Then
+        ElseIf Strings.Right(ThisInstanceFileName, 4) = ".htm" Or Strings.Right(ThisInstanceFileName, 5) = ".html" Then
             SaveDialog.FilterIndex = 4
-        ElseIf Right(ThisInstanceFileName, 4) = ".mht" Then
+        ElseIf Strings.Right(ThisInstanceFileName, 4) = ".mht" Then
             SaveDialog.FilterIndex = 5
-        ElseIf Right(ThisInstanceFileName, 4) = ".odt" Then
+        ElseIf Strings.Right(ThisInstanceFileName, 4) = ".odt" Then
             SaveDialog.FilterIndex = 6
-        ElseIf Right(ThisInstanceFileName, 4) = ".doc" Then
+        ElseIf Strings.Right(ThisInstanceFileName, 4) = ".doc" Then
             SaveDialog.FilterIndex = 7
-        ElseIf Right(ThisInstanceFileName, 4) = ".xml" Then
+        ElseIf Strings.Right(ThisInstanceFileName, 4) = ".xml" Then
             SaveDialog.FilterIndex = 8
-        ElseIf Right(ThisInstanceFileName, 5) = ".epub" Then
+        ElseIf Strings.Right(ThisInstanceFileName, 5) = ".epub" Then
             SaveDialog.FilterIndex = 9
         Else
             SaveDialog.FilterIndex = 1

@@ -26,7 +26,7 @@ Partial Public Class Form1
     Friend WithEvents GalleryChangeStyleItem1 As DevExpress.XtraRichEdit.UI.GalleryChangeStyleItem
 
 #Region " Intialization/Termination "
-    Dim synth As SpeechSynthesizer
+    Dim synth As New SpeechSynthesizer
     Dim ConfidenceLevel As Double
     Friend SupportedOS As Boolean
     Friend SupportedCulture As Boolean

@@ -143,13 +143,13 @@ Partial Class Form1
         Me.ClientSize = New System.Drawing.Size(1048, 750)
         Me.Controls.Add(Me.BackstageViewControl1)
         Me.Controls.Add(Me.richEditControl)
-        Me.Controls.Add(Me.RibbonStatusBar1)
+        Me.Controls.Add(Me.d)
         Me.Controls.Add(Me.ribbonControl)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "Form1"
         Me.Ribbon = Me.ribbonControl
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.StatusBar = Me.RibbonStatusBar1
+        Me.StatusBar = Me.d
         Me.Text = "JalleTix"
         CType(Me.ribbonControl, System.ComponentModel.ISupportInitialize).EndInit()
         Me.BackstageViewControl1.ResumeLayout(False)

@@ -1,6 +1,21 @@
 Partial Class Form1
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     Friend WithEvents BarButtonItemOpen As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents BarButtonItemClose As DevExpress.XtraBars.BarButtonItem

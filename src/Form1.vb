@@ -94,6 +94,8 @@ Partial Public Class Form1
     End Sub
     Public recognizer As New SpeechRecognitionEngine()
     Public recognizetext As New SpeechRecognitionEngine()
+    Private InitializingStyles As Boolean
+    Private AutoCapPerformed As Boolean
 
     Public Sub InitSkins()
         DevExpress.Skins.SkinManager.EnableFormSkins()

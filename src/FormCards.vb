@@ -65,6 +65,7 @@ Public Class FormCards
         style = MsgBoxStyle.Information
 
         dir = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
+        If dir = "" Then dir = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
         dinfo = My.Computer.FileSystem.GetDirectoryInfo(dir)
         Dim dt As DateTime = dinfo.CreationTime
         Dim [cdate] As Object = dt.ToOADate

@@ -678,10 +678,10 @@ Public Class FormLaunch
         'create the main window here 
         Dim strarray() As String = System.Environment.GetCommandLineArgs()
         ' Index 0 is the executable path, so arguments start at 1. Only the first argument
-        ' beginning with "c:\", in any letter case, is taken as the file to open; otherwise fname
+        ' beginning with "c:\", in any letter case, or with "/" is taken as the file to open; otherwise fname
         ' stays "New".
         For i = 1 To UBound(strarray)
-            If LCase(strarray(i)).StartsWith("c:\") Then
+            If LCase(strarray(i)).StartsWith("c:\") OrElse strarray(i).StartsWith("/") Then
                 fname = strarray(i)
                 Exit For
             End If
@@ -904,6 +904,7 @@ Public Class FormLaunch
 
         rmessage = "OK"
         folderpath = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
+        If folderpath = "" Then folderpath = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
 
 
         'get the creationtime of the folderpath

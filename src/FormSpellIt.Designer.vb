@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FormSpellIt
     Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -1323,4 +1339,100 @@ Partial Class FormSpellIt
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents LabelLetter1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelArrow11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelNumber11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelLetter11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelBorder As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents HScrollBar1 As DevExpress.XtraEditors.HScrollBar
+    Friend WithEvents LabelTop As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents Label2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ButtonSpellit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ButtonOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ButtonCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl27 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl28 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl29 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl30 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl31 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl32 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl33 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl34 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl35 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl36 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl37 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl38 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl39 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl40 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl41 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl42 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl43 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl44 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl45 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl46 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl47 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl48 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl49 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl50 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl51 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl52 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl55 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl54 As DevExpress.XtraEditors.LabelControl
 End Class

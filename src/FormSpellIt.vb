@@ -16,6 +16,26 @@ Partial Public Class FormSpellIt
     Friend WithEvents LabelControl60 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents LabelControl59 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents LabelWord As DevExpress.XtraEditors.LabelControl
+    Dim recspell As New SpeechRecognitionEngine
+    Friend TargetWord As String
+    Friend ExitStatus As String
+    Dim RecogInitialized As Boolean
+    Dim CanUndo As Boolean
+    Dim LastActionUndo As Boolean
+    Dim WordLength As Integer
+    Dim CursorWordPos As Integer
+    Dim CursorBoxNo As Integer
+    Dim CursorDisplayNo As Integer
+    Dim LeftMostDisplayNo As Integer
+    Dim HighestDisplayNo As Integer
+    ' Undo history: one entry per undo point, newest last.
+    Dim LastTargetWord As New ArrayList
+    Dim LastCursorWordPos As New ArrayList
+    Dim LastCursorBoxNo As New ArrayList
+    Dim LastCursorDisplayNo As New ArrayList
+    Dim LastLeftMostDisplayNo As New ArrayList
+    Dim LastHighestDisplayNo As New ArrayList
+    Dim LastWordLength As New ArrayList
 
     Private Sub FormSpellIt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

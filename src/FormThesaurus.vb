@@ -1,7 +1,7 @@
 Imports NHunspell
 Imports DevExpress.XtraEditors.Controls
 Public Class FormThesaurus
-    Dim thes As New MyThes(FormLaunch.DictionaryPath + "\th_en_us_new.dat")
+    Dim thes As New MyThes(FormLaunch.DictionaryPath + "\th_en_US_new.dat")
     Friend ReplacementWord, InitialWord As String
     Friend ReplaceFlag As Boolean
 
@@ -37,7 +37,7 @@ Public Class FormThesaurus
         ListBoxResults.Items.Clear()
         ' The Hunspell instance is opened for each search and disposed at the end of the Using
         ' block. The thesaurus file itself is loaded once, when the form is created.
-        Using hun As New Hunspell(FormLaunch.DictionaryPath + "\en_us.aff", FormLaunch.DictionaryPath + "\en_us.dic")
+        Using hun As New Hunspell(FormLaunch.DictionaryPath + "\en_US.aff", FormLaunch.DictionaryPath + "\en_US.dic")
             Dim result As ThesResult = thes.Lookup(term, hun)
             Try
                 For i As Integer = 0 To result.Meanings.Count - 1
@@ -132,7 +132,7 @@ Public Class FormThesaurus
         replacement = Trim(CStr(ListBoxResults.SelectedItem))
         'Check for html tag
 
-        If Left(replacement, 1) = "<" Then replacement = Trim(CStr(ListBoxResults.Items(ListBoxResults.SelectedIndex + 1)))
+        If Strings.Left(replacement, 1) = "<" Then replacement = Trim(CStr(ListBoxResults.Items(ListBoxResults.SelectedIndex + 1)))
 
         TextBoxReplacement.Text = replacement
         ' Replace is enabled only when the caller set ReplaceFlag. Copy is always allowed.
@@ -148,7 +148,7 @@ Public Class FormThesaurus
         SearchWord = Trim(CStr(ListBoxResults.SelectedItem))
         'Check for presence of <html> tags
 
-        If Left(SearchWord, 1) = "<" Then SearchWord = Trim(CStr(ListBoxResults.Items(ListBoxResults.SelectedIndex + 1)))
+        If Strings.Left(SearchWord, 1) = "<" Then SearchWord = Trim(CStr(ListBoxResults.Items(ListBoxResults.SelectedIndex + 1)))
 
         AddToComboBoxSearchWord(SearchWord, True)
         TextBoxReplacement.Text = SearchWord
@@ -168,7 +168,7 @@ Public Class FormThesaurus
             Replacement = Trim(CStr(ListBoxResults.SelectedItem))
 
             'Check for presence of <html> tags
-            If Left(Replacement, 1) = "<" Then Replacement = Trim(CStr(ListBoxResults.Items(ListBoxResults.SelectedIndex + 1)))
+            If Strings.Left(Replacement, 1) = "<" Then Replacement = Trim(CStr(ListBoxResults.Items(ListBoxResults.SelectedIndex + 1)))
 
             TextBoxReplacement.Text = Replacement
             If ReplaceFlag Then ButtonReplace.Enabled = True

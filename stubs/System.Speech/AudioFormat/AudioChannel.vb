@@ -1,0 +1,9 @@
+' Stand-in for System.Speech AudioFormat: the namespace is only imported by src/ (Form1.7.vb, Form1.16.vb); this one enum makes it exist.
+Namespace System.Speech.AudioFormat
+
+    Public Enum AudioChannel
+        Mono = 1
+        Stereo = 2
+    End Enum
+
+End Namespace
