@@ -469,9 +469,7 @@ Namespace DevExpress.XtraRichEdit
             start = Math.Max(0, Math.Min(start, old.Length))
             length = Math.Max(0, Math.Min(length, old.Length - start))
             If length = 0 AndAlso text.Length = 0 Then Return 0
-            Dim swDbg = Diagnostics.Stopwatch.StartNew()
             Dim record As UndoStep = RecordStep(start, length, typing, text)
-            Console.WriteLine("DBG record " & swDbg.ElapsedMilliseconds) : swDbg.Restart()
             Dim firstParagraph As Integer = ParagraphIndexAt(start)
             Dim paragraphStart, paragraphEnd As Integer
             ParagraphBounds(firstParagraph, paragraphStart, paragraphEnd)
@@ -487,7 +485,6 @@ Namespace DevExpress.XtraRichEdit
             ElseIf removed > added Then
                 Paragraphs.RemoveRange(firstParagraph + 1 + added, removed - added)
             End If
-            Console.WriteLine("DBG paras " & swDbg.ElapsedMilliseconds) : swDbg.Restart()
             Dim startsParagraph As Boolean = start = paragraphStart
             Dim restOfParagraph As Boolean = start + length < old.Length AndAlso old(start + length) <> ControlChars.Lf
             Quietly(Sub()
@@ -502,11 +499,8 @@ Namespace DevExpress.XtraRichEdit
                                 format = info.Style.ToRun()
                             End If
                         End If
-                        Console.WriteLine("DBG format " & swDbg.ElapsedMilliseconds) : swDbg.Restart()
                         SelectRange(start, length)
-                        Console.WriteLine("DBG select " & swDbg.ElapsedMilliseconds) : swDbg.Restart()
                         Box.SelectedText = text
-                        Console.WriteLine("DBG settext " & swDbg.ElapsedMilliseconds) : swDbg.Restart()
                         textCache = Nothing
                         If runs IsNot Nothing Then
                             WriteFormats(start, runs)
@@ -524,9 +518,7 @@ Namespace DevExpress.XtraRichEdit
                                   End Function
                         Dim newStart As Integer = map(selStart, False)
                         SelectRange(newStart, map(selEnd, True) - newStart)
-                        Console.WriteLine("DBG reselect " & swDbg.ElapsedMilliseconds) : swDbg.Restart()
                     End Sub)
-            Console.WriteLine("DBG quietly end " & swDbg.ElapsedMilliseconds) : swDbg.Restart()
             pendingFormat = Nothing
             If record IsNot Nothing Then record.SelectionAfter = New Point(Box.SelectionStart, SelLength)
             If raise AndAlso grouping = 0 Then ContentWasChanged()
