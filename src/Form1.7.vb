@@ -226,6 +226,7 @@ Partial Public Class Form1
             SupportedOS = False
             Exit Sub
         End If
+        SupportedOS = True
         Dim ri As RecognizerInfo = recognizer.RecognizerInfo
         ' The culture name is lowercased before comparing, so "en-US" matches. Any other culture
         ' exits with no grammars loaded.
@@ -233,6 +234,7 @@ Partial Public Class Form1
             SupportedCulture = False
             Exit Sub
         End If
+        SupportedCulture = True
         recognizer.RequestRecognizerUpdate()
         recognizer.LoadGrammar(New DictationGrammar("grammar:dictation") With {.Name = "dictation", .Weight = 1.0F, .Enabled = True})
         ' The spelling grammar is loaded but disabled, so only plain dictation is active until it

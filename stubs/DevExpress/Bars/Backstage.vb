@@ -56,6 +56,11 @@ Namespace DevExpress.XtraBars.Ribbon
         ''' <summary>The backstage view whose Items hold this item.</summary>
         Friend Property Owner As BackstageViewControl
 
+        ''' <summary>Clicks the item as its button in the view would.</summary>
+        Public Sub PerformClick()
+            OnClick()
+        End Sub
+
         Friend Overridable Sub OnClick()
             RaiseEvent ItemClick(Me, New BackstageViewItemEventArgs(Me))
         End Sub

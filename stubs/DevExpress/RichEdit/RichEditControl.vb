@@ -193,7 +193,7 @@ Namespace DevExpress.XtraRichEdit
             If dpiXValue > 0 Then Return
             dpiXValue = 96 : dpiYValue = 96
             Try
-                Using g As Graphics = Box.CreateGraphics()
+                Using g As Graphics = CreateGraphics()
                     dpiXValue = g.DpiX : dpiYValue = g.DpiY
                 End Using
             Catch ex As Exception
@@ -423,16 +423,29 @@ Namespace DevExpress.XtraRichEdit
             Return models
         End Function
 
+        ''' <summary>Formats runs of text from start on. What is formatted so already is left alone: in a document with
+        ''' wrapped lines each change makes Mono lay out the whole text again.</summary>
         Private Sub WriteFormats(ByVal start As Integer, ByVal runs As List(Of TextRun))
             Dim offset As Integer = start
             For Each run In runs
                 If run.Text.Length > 0 Then
                     SelectRange(offset, run.Text.Length)
-                    Box.SelectionFont = run.GetFont()
-                    Box.SelectionColor = run.ShownColor()
+                    ShowFormat(run)
                 End If
                 offset += run.Text.Length
             Next
+        End Sub
+
+        ''' <summary>Gives the selection a run's font and colour, unless it has them.</summary>
+        Private Sub ShowFormat(ByVal run As TextRun)
+            Dim font As Font = run.GetFont(), shown As Font = Box.SelectionFont
+            If shown Is Nothing OrElse shown.Name <> font.Name OrElse shown.SizeInPoints <> font.SizeInPoints OrElse shown.Style <> font.Style Then Box.SelectionFont = font
+            If Box.SelectionColor.ToArgb() <> run.ShownColor().ToArgb() Then Box.SelectionColor = run.ShownColor()
+        End Sub
+
+        ''' <summary>Gives the selection an alignment, unless it has it.</summary>
+        Private Sub ShowAlignment(ByVal alignment As API.Native.ParagraphAlignment)
+            If Box.SelectionAlignment <> ToHorizontal(alignment) Then Box.SelectionAlignment = ToHorizontal(alignment)
         End Sub
 
         Private Sub WriteRuns(ByVal start As Integer, ByVal length As Integer, ByVal runs As List(Of TextRun))
@@ -456,7 +469,7 @@ Namespace DevExpress.XtraRichEdit
             For index As Integer = Math.Max(0, first) To Math.Min(last, Paragraphs.Count - 1)
                 Dim finish As Integer = If(index + 1 < starts.Count, starts(index + 1) - 1, TextLength)
                 SelectRange(starts(index), finish - starts(index))
-                Box.SelectionAlignment = ToHorizontal(Paragraphs(index).Alignment)
+                ShowAlignment(Paragraphs(index).Alignment)
             Next
         End Sub
 
@@ -687,10 +700,9 @@ Namespace DevExpress.XtraRichEdit
                             Dim finish As Integer = If(index + 1 < starts.Count, starts(index + 1) - 1, TextLength)
                             Dim run As TextRun = own.ToRun()
                             SelectRange(starts(index), finish - starts(index))
-                            Box.SelectionFont = run.GetFont()
-                            Box.SelectionColor = run.ShownColor()
+                            ShowFormat(run)
                             Paragraphs(index) = New ParagraphInfo With {.Style = own, .Alignment = own.EffectiveAlignment}
-                            Box.SelectionAlignment = ToHorizontal(own.EffectiveAlignment)
+                            ShowAlignment(own.EffectiveAlignment)
                         Next
                         SelectRange(s0, l0)
                     End Sub)
