@@ -68,6 +68,15 @@ Public NotInheritable Class UI
         If Not ready.WaitOne(120000) OrElse Errors.Count > 0 Then Throw New Exception("the program did not start: " & String.Join(vbLf, Errors) & String.Join(vbLf, Messages))
     End Sub
 
+    Private Shared ReadOnly handlers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+
+    ''' <summary>Runs this once on the next shown form of type T (e.g. to close a modal dialog).</summary>
+    Public Shared Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
+        SyncLock handlers
+            handlers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
+        End SyncLock
+    End Sub
+
     ''' <summary>Clicks the button with this text on the next message box (else the first button).</summary>
     Public Shared Sub Answer(ByVal buttonText As String)
         answers.Enqueue(buttonText)
@@ -76,7 +85,14 @@ Public NotInheritable Class UI
     ' Continues the trial dialog at start and answers message boxes, which would block a test.
     Private Shared Sub Watch()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If TypeOf f Is FormSchool AndAlso f.Visible Then
+            Dim handler As KeyValuePair(Of Type, Action(Of Form)) = Nothing
+            SyncLock handlers
+                handler = handlers.FirstOrDefault(Function(h) h.Key Is f.GetType)
+                If handler.Value IsNot Nothing AndAlso f.Visible Then handlers.Remove(handler) Else handler = Nothing
+            End SyncLock
+            If handler.Value IsNot Nothing Then
+                handler.Value.Invoke(f)
+            ElseIf TypeOf f Is FormSchool AndAlso f.Visible Then
                 CType(f, FormSchool).ButtonContinue.PerformClick()
             ElseIf f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
                 Dim buttons = f.Controls.OfType(Of Button).ToList
