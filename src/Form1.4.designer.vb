@@ -390,6 +390,7 @@ Partial Class Form1
         Me.GalleryChangeStyleItem1.Gallery.ColumnCount = 10
         Me.GalleryChangeStyleItem1.Gallery.Groups.AddRange(New DevExpress.XtraBars.Ribbon.GalleryItemGroup() {GalleryItemGroup18})
         Me.GalleryChangeStyleItem1.Gallery.ImageSize = New System.Drawing.Size(65, 46)
+        Me.GalleryChangeStyleItem1.GalleryDropDown = Me.GalleryDropDownStyles
         Me.GalleryChangeStyleItem1.Id = 272
         Me.GalleryChangeStyleItem1.Name = "GalleryChangeStyleItem1"
         Me.FindItem1.Id = 273

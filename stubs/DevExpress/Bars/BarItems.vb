@@ -335,6 +335,28 @@ Namespace DevExpress.XtraBars
         Inherits BarItem
 
         Public ReadOnly Property Gallery As New DevExpress.XtraBars.Ribbon.InRibbonGallery()
+        ''' <summary>When set, a click shows this drop-down instead of the gallery's own list.</summary>
+        Public Property GalleryDropDown As DevExpress.XtraBars.Ribbon.GalleryDropDown
+        Friend ShownMenu As ContextMenuStrip
+
+        ''' <summary>Fills the gallery before it is shown.</summary>
+        Friend Overridable Sub FillGallery()
+        End Sub
+
+        ''' <summary>A click raises ItemClick, then lists the gallery's items in a menu below the link.</summary>
+        Friend Overrides Sub OnClick(ByVal link As BarItemLink)
+            MyBase.OnClick(link)
+            FillGallery()
+            Dim point As Point = If(link IsNot Nothing AndAlso link.View IsNot Nothing, link.View.PointToScreen(New Point(0, link.View.Height)), Cursor.Position)
+            If GalleryDropDown IsNot Nothing Then
+                GalleryDropDown.ShowPopup(point)
+                Return
+            End If
+            If ShownMenu IsNot Nothing Then ShownMenu.Dispose()
+            ShownMenu = New ContextMenuStrip()
+            DevExpress.XtraBars.Ribbon.GalleryMenus.AddItems(ShownMenu.Items, Gallery)
+            ShownMenu.Show(point)
+        End Sub
     End Class
 
     ''' <summary>Captions for the items, pages and groups of the rich-edit UI, which the designer leaves without text.</summary>

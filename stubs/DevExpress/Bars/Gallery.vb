@@ -1,8 +1,22 @@
-' Stand-in for DevExpress XtraBars.Ribbon: galleries, the gallery drop-down, the application menu and the skin gallery helper (plain).
+' Stand-in for DevExpress XtraBars.Ribbon: galleries (items listed as menu entries), the gallery drop-down, the application menu and the skin gallery helper (skin names only).
 Namespace DevExpress.XtraBars.Ribbon
 
+    ''' <summary>A group of gallery items: each item's caption and what choosing it does.</summary>
     Public Class GalleryItemGroup
+        Friend ReadOnly Items As New List(Of KeyValuePair(Of String, Action))
     End Class
+
+    Friend Module GalleryMenus
+        ''' <summary>Adds a menu entry for each item of the gallery.</summary>
+        Friend Sub AddItems(ByVal items As ToolStripItemCollection, ByVal gallery As BaseGallery)
+            For Each group As GalleryItemGroup In gallery.Groups
+                For Each entry As KeyValuePair(Of String, Action) In group.Items
+                    Dim action As Action = entry.Value
+                    items.Add(entry.Key, Nothing, Sub(sender As Object, e As EventArgs) action())
+                Next
+            Next
+        End Sub
+    End Module
 
     Public Class GalleryItemGroupCollection
         Inherits List(Of GalleryItemGroup)
@@ -63,6 +77,11 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Public ReadOnly Property Gallery As New GalleryControlGallery()
         Public Property MenuDrawMode As MenuDrawMode
+
+        Friend Overrides Sub AddMenuItems(ByVal items As ToolStripItemCollection)
+            MyBase.AddMenuItems(items)
+            GalleryMenus.AddItems(items, Gallery)
+        End Sub
     End Class
 
     ''' <summary>A menu for the application button with an optional right pane (plain: a popup menu).</summary>
@@ -83,9 +102,19 @@ End Namespace
 
 Namespace DevExpress.XtraBars.Helpers
 
-    ''' <summary>Fills a gallery with the skins; there are no skins here, so it leaves the gallery as it is.</summary>
+    ''' <summary>Fills a gallery with the skin names; choosing one makes it the program's skin (nothing is painted differently).</summary>
     Public Class SkinHelper
+        Private Shared ReadOnly SkinNames() As String = {"DevExpress Style", "DevExpress Dark Style", "Office 2010 Blue", "Office 2010 Black", "Office 2010 Silver",
+            "Office 2007 Blue", "Seven", "Black", "Blue", "Caramel", "Coffee", "Lilian", "Money Twins"}
+
         Public Shared Sub InitSkinGallery(ByVal gallery As RibbonGalleryBarItem, ByVal useDefaultCustomization As Boolean)
+            Dim group As New DevExpress.XtraBars.Ribbon.GalleryItemGroup()
+            For Each name As String In SkinNames
+                Dim skin As String = name
+                group.Items.Add(New KeyValuePair(Of String, Action)(skin, Sub() DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName = skin))
+            Next
+            gallery.Gallery.Groups.Clear()
+            gallery.Gallery.Groups.Add(group)
         End Sub
     End Class
 

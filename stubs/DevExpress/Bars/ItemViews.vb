@@ -99,7 +99,7 @@ Namespace DevExpress.XtraBars
         Private ReadOnly ToolTips As New ToolTip()
 
         Private Function HasMenu(ByVal item As BarItem) As Boolean
-            If TypeOf item Is BarSubItem Then Return True
+            If TypeOf item Is BarSubItem OrElse TypeOf item Is RibbonGalleryBarItem Then Return True
             If TypeOf item Is BarButtonItem Then
                 Dim button As BarButtonItem = DirectCast(item, BarButtonItem)
                 Return button.ButtonStyle = BarButtonStyle.DropDown OrElse (button.ActAsDropDown AndAlso button.DropDownControl IsNot Nothing)

@@ -2,6 +2,7 @@
 ' The RichTextBox is the model: a document position is its character index, a paragraph end is one "\n".
 ' Beside it the control keeps each paragraph's style and alignment (Mono's RTF loses alignment) and its own undo
 ' history (Mono's undo is unreliable); formatting is read back through the RTF that Mono writes.
+' Mono's RichTextBox draws no zoom, so the box shows the fonts scaled by the zoom factor; what is read back is scaled back.
 Namespace DevExpress.XtraRichEdit
 
     Public Class RichEditControl
@@ -166,11 +167,11 @@ Namespace DevExpress.XtraRichEdit
             Set(ByVal value As Single)
                 value = Math.Max(0.1F, Math.Min(5.0F, value))
                 If value = zoomValue Then Return
+                Dim models As List(Of ParagraphModel) = DocumentModel()
+                Dim start As Integer = Box.SelectionStart, length As Integer = SelLength
                 zoomValue = value
-                Try
-                    Box.ZoomFactor = value
-                Catch ex As Exception
-                End Try
+                SetContent(models)
+                Quietly(Sub() SelectRange(start, length))
                 RaiseEvent ZoomChanged(Me, EventArgs.Empty)
             End Set
         End Property
@@ -337,7 +338,7 @@ Namespace DevExpress.XtraRichEdit
             Quietly(Sub()
                         Dim start As Integer = Box.SelectionStart, length As Integer = SelLength
                         SelectRange(Math.Max(0, Math.Min(offset, TextLength - 1)), If(TextLength > 0, 1, 0))
-                        run = TextRun.FromFont(Box.SelectionFont, Box.SelectionColor)
+                        run = Unzoomed(TextRun.FromFont(Box.SelectionFont, Box.SelectionColor))
                         SelectRange(start, length)
                     End Sub)
             Return run
@@ -373,6 +374,7 @@ Namespace DevExpress.XtraRichEdit
                     End Sub)
             Try
                 runs = ParagraphsToRuns(RtfFormat.Parse(rtf, expected))
+                ExactSizes(start, runs)
             Catch ex As Exception
                 runs.Clear()
             End Try
@@ -438,9 +440,35 @@ Namespace DevExpress.XtraRichEdit
 
         ''' <summary>Gives the selection a run's font and colour, unless it has them.</summary>
         Private Sub ShowFormat(ByVal run As TextRun)
-            Dim font As Font = run.GetFont(), shown As Font = Box.SelectionFont
+            Dim font As Font = Zoomed(run).GetFont(), shown As Font = Box.SelectionFont
             If shown Is Nothing OrElse shown.Name <> font.Name OrElse shown.SizeInPoints <> font.SizeInPoints OrElse shown.Style <> font.Style Then Box.SelectionFont = font
             If Box.SelectionColor.ToArgb() <> run.ShownColor().ToArgb() Then Box.SelectionColor = run.ShownColor()
+        End Sub
+
+        ''' <summary>A run as the box shows it at the zoom factor.</summary>
+        Private Function Zoomed(ByVal run As TextRun) As TextRun
+            If zoomValue = 1 Then Return run
+            run = run.Clone()
+            run.FontSize *= zoomValue
+            Return run
+        End Function
+
+        ''' <summary>A run read from the box's font, at the document's size (to the half point).</summary>
+        Private Function Unzoomed(ByVal run As TextRun) As TextRun
+            If zoomValue = 1 Then Return run
+            run.FontSize = CSng(Math.Round(run.FontSize / zoomValue * 2) / 2)
+            Return run
+        End Function
+
+        ''' <summary>Mono writes RTF font sizes to the half point, too coarse for zoomed sizes, so each run read from
+        ''' RTF at a zoom other than 1 takes its size from the box's font at its first character.</summary>
+        Private Sub ExactSizes(ByVal start As Integer, ByVal runs As List(Of TextRun))
+            If zoomValue = 1 Then Return
+            Dim offset As Integer = start
+            For Each run As TextRun In runs
+                If run.Text.Length > 0 AndAlso run.Text <> vbLf Then run.FontSize = FormatAt(offset).FontSize
+                offset += run.Text.Length
+            Next
         End Sub
 
         ''' <summary>Gives the selection an alignment, unless it has it.</summary>
@@ -715,6 +743,32 @@ Namespace DevExpress.XtraRichEdit
             Next
         End Sub
 
+        ''' <summary>Gives the selected paragraphs a paragraph style (its formatting replaces theirs), or the selected
+        ''' text (what is typed next, when nothing is selected) what a character style sets.</summary>
+        Friend Sub ApplyStyle(ByVal style As API.Native.CharacterPropertiesBase)
+            Dim start As Integer = Box.SelectionStart, length As Integer = SelLength
+            If TypeOf style Is API.Native.CharacterStyle Then
+                If length = 0 Then SetPendingFormat(style.Over(InsertionFormat())) Else ChangeRuns(start, length, Function(run) style.Over(run))
+                Return
+            End If
+            Dim paragraphStyle As API.Native.ParagraphStyle = DirectCast(style, API.Native.ParagraphStyle)
+            Dim first As Integer = ParagraphIndexAt(start), last As Integer = ParagraphIndexAt(start + length)
+            Dim starts As List(Of Integer) = ParagraphStarts()
+            Dim from As Integer = starts(first), finish As Integer = If(last + 1 < starts.Count, starts(last + 1) - 1, TextLength)
+            Grouped(from, finish - from, Function()
+                                             For index As Integer = first To last
+                                                 Paragraphs(index) = New ParagraphInfo With {.Style = paragraphStyle, .Alignment = paragraphStyle.EffectiveAlignment}
+                                             Next
+                                             Quietly(Sub()
+                                                         SelectRange(from, finish - from)
+                                                         ShowFormat(paragraphStyle.ToRun())
+                                                         ShowAlignment(first, last)
+                                                         SelectRange(start, length)
+                                                     End Sub)
+                                             Return finish - from
+                                         End Function)
+        End Sub
+
         Public Sub BeginUpdate()
             updateLevel += 1
         End Sub
@@ -781,7 +835,20 @@ Namespace DevExpress.XtraRichEdit
                 Dim replacement As String = info.ReplaceWith.ToString()
                 If replacement <> info.Text Then ReplaceText(info.StartOffset, info.EndOffset - info.StartOffset, replacement, typing:=True, raise:=False)
             End If
+            If Options.AutoCorrect.CorrectTwoInitialCapitals AndAlso text.Length = 1 AndAlso Not Char.IsLetter(text(0)) Then CorrectTwoInitialCapitals(start)
             ContentWasChanged()
+        End Sub
+
+        ''' <summary>A word that ends at wordEnd and starts with two capitals followed by small letters ("THis") gets
+        ''' its second letter made small.</summary>
+        Private Sub CorrectTwoInitialCapitals(ByVal wordEnd As Integer)
+            Dim text As String = PlainText, first As Integer = wordEnd
+            While first > 0 AndAlso Char.IsLetter(text(first - 1))
+                first -= 1
+            End While
+            Dim word As String = text.Substring(first, wordEnd - first)
+            If word.Length < 3 OrElse Not Char.IsUpper(word(0)) OrElse Not Char.IsUpper(word(1)) OrElse Not word.Substring(2).All(AddressOf Char.IsLower) Then Return
+            ReplaceText(first + 1, 1, Char.ToLower(word(1)), typing:=True, raise:=False)
         End Sub
 
         Friend Sub BackSpace()
@@ -894,6 +961,8 @@ Namespace DevExpress.XtraRichEdit
                             Box.SelectedText = ""
                             textCache = Nothing
                         End If
+                        ' Mono reads RTF font sizes to the whole point, so zoomed sizes are given run by run.
+                        If zoomValue <> 1 Then WriteFormats(0, ParagraphsToRuns(If(models, RtfFormat.Parse(Box.Rtf, PlainText))))
                         Dim starts As List(Of Integer) = ParagraphStarts()
                         Paragraphs = New List(Of ParagraphInfo)
                         For index As Integer = 0 To starts.Count - 1
@@ -912,7 +981,7 @@ Namespace DevExpress.XtraRichEdit
                         Next
                         If TextLength = 0 Then
                             Dim format As TextRun = Paragraphs(0).Style.ToRun()
-                            Box.SelectionFont = format.GetFont()
+                            Box.SelectionFont = Zoomed(format).GetFont()
                             Box.SelectionColor = format.ShownColor()
                         End If
                         SelectRange(0, 0)
@@ -991,6 +1060,11 @@ Namespace DevExpress.XtraRichEdit
             Dim models As List(Of ParagraphModel) = Nothing
             Try
                 models = RtfFormat.Parse(Box.Rtf, text)
+                Dim offset As Integer = 0
+                For Each model As ParagraphModel In models
+                    ExactSizes(offset, model.Runs)
+                    offset += model.Text.Length + 1
+                Next
             Catch ex As Exception
             End Try
             If models Is Nothing OrElse models.Count < expected.Length OrElse Enumerable.Range(0, expected.Length).Any(Function(k) models(k).Text <> expected(k)) Then
@@ -1039,10 +1113,10 @@ Namespace DevExpress.XtraRichEdit
 #End Region
 
 #Region "Pages and printing"
-        ''' <summary>The height of a Letter page's text (11 inches less two one-inch margins) in screen pixels.</summary>
+        ''' <summary>The height of a Letter page's text (11 inches less two one-inch margins) in screen pixels at the zoom shown.</summary>
         Private ReadOnly Property PageHeight As Single
             Get
-                Return 9 * DpiY
+                Return 9 * DpiY * zoomValue
             End Get
         End Property
 

@@ -168,6 +168,19 @@ Namespace DevExpress.XtraRichEdit.API.Native
             run.ForeColor = If(color Is Nothing, System.Drawing.Color.Empty, CType(color, Color))
             Return run
         End Function
+
+        ''' <summary>The run with what this style (or a parent) sets laid over its formatting.</summary>
+        Friend Function Over(ByVal run As DevExpress.XtraRichEdit.TextRun) As DevExpress.XtraRichEdit.TextRun
+            run = run.Clone()
+            If Effective(NameOf(FontName)) IsNot Nothing Then run.FontName = CStr(Effective(NameOf(FontName)))
+            If Effective(NameOf(FontSize)) IsNot Nothing AndAlso CSng(Effective(NameOf(FontSize))) > 0 Then run.FontSize = CSng(Effective(NameOf(FontSize)))
+            If Effective(NameOf(Bold)) IsNot Nothing Then run.Bold = CBool(Effective(NameOf(Bold)))
+            If Effective(NameOf(Italic)) IsNot Nothing Then run.Italic = CBool(Effective(NameOf(Italic)))
+            If Effective(NameOf(Underline)) IsNot Nothing Then run.Underline = CType(Effective(NameOf(Underline)), UnderlineType) <> UnderlineType.None
+            If Effective(NameOf(Strikeout)) IsNot Nothing Then run.Strike = CType(Effective(NameOf(Strikeout)), StrikeoutType) <> StrikeoutType.None
+            If Effective(NameOf(ForeColor)) IsNot Nothing Then run.ForeColor = CType(Effective(NameOf(ForeColor)), Color)
+            Return run
+        End Function
     End Class
 
     Public Class CharacterStyle

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress XtraRichEdit.UI: the rich-edit ribbon items (plain: they show and do nothing of their own).
+' Stand-in for DevExpress XtraRichEdit.UI: the rich-edit ribbon items (plain: they show and do nothing of their own, except the style gallery).
 Namespace DevExpress.XtraRichEdit.UI
 
     Public Class AddParagraphsToTableOfContentItem
@@ -217,8 +217,29 @@ Namespace DevExpress.XtraRichEdit.UI
         Inherits DevExpress.XtraBars.BarButtonItem
     End Class
 
+    ''' <summary>The style gallery: it lists the editor's paragraph styles and the character styles no paragraph
+    ''' style links to; choosing one applies it to the selection.</summary>
     Public Class GalleryChangeStyleItem
         Inherits DevExpress.XtraBars.RibbonGalleryBarItem
+
+        Friend Property Control As DevExpress.XtraRichEdit.RichEditControl
+
+        Friend Overrides Sub FillGallery()
+            If Control Is Nothing Then Return
+            If Gallery.Groups.Count = 0 Then Gallery.Groups.Add(New DevExpress.XtraBars.Ribbon.GalleryItemGroup())
+            Dim items As List(Of KeyValuePair(Of String, Action)) = Gallery.Groups(0).Items
+            items.Clear()
+            Dim document As DevExpress.XtraRichEdit.API.Native.Document = Control.Document
+            For Each style As DevExpress.XtraRichEdit.API.Native.ParagraphStyle In document.ParagraphStyles
+                Dim chosen As DevExpress.XtraRichEdit.API.Native.ParagraphStyle = style
+                items.Add(New KeyValuePair(Of String, Action)(style.Name, Sub() Control.ApplyStyle(chosen)))
+            Next
+            For Each style As DevExpress.XtraRichEdit.API.Native.CharacterStyle In document.CharacterStyles
+                Dim chosen As DevExpress.XtraRichEdit.API.Native.CharacterStyle = style
+                If document.ParagraphStyles.Any(Function(p) p.LinkedStyle Is chosen) Then Continue For
+                items.Add(New KeyValuePair(Of String, Action)(style.Name, Sub() Control.ApplyStyle(chosen)))
+            Next
+        End Sub
     End Class
 
     Public Class GoToNextHeaderFooterItem

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress XtraRichEdit.UI: the rich-edit ribbon pages, groups, contextual categories and the bar controller (plain).
+' Stand-in for DevExpress XtraRichEdit.UI: the rich-edit ribbon pages, groups, contextual categories and the bar controller (it gives the style gallery its editor).
 Namespace DevExpress.XtraRichEdit.UI
 
     ''' <summary>Links the rich-edit bar items to the editor; here it only holds them.</summary>
@@ -12,7 +12,11 @@ Namespace DevExpress.XtraRichEdit.UI
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
+        ''' <summary>The style gallery works on the controller's editor.</summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            For Each item As GalleryChangeStyleItem In BarItems.OfType(Of GalleryChangeStyleItem)()
+                item.Control = Control
+            Next
         End Sub
     End Class
 
