@@ -309,6 +309,7 @@ Public Class FormCards
             Me.Hide()
 
             Exit Sub
+        End If
 
 BadCard:
 
@@ -328,8 +329,6 @@ BadCard:
             End If
 
             Me.Height = 446
-
-        End If
 
     End Sub
 

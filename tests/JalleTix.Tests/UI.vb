@@ -13,9 +13,12 @@ Public NotInheritable Class UI
     ''' <summary>The launcher's default instance, as the program's own code sees it.</summary>
     Friend Shared ReadOnly Property Launch As FormLaunch
         Get
-            Return JalleTix.My.MyProject.Forms.FormLaunch
+            ' Default instances belong to the thread that makes them: take the UI thread's.
+            Start()
+            Return launchForm
         End Get
     End Property
+    Private Shared launchForm As FormLaunch
 
     ''' <summary>The first editor window, started through the trial dialog on first use.</summary>
     Friend Shared ReadOnly Property Editor As Form1
@@ -46,9 +49,10 @@ Public NotInheritable Class UI
                 watcher.Start()
                 Try
                     ' The launcher hides itself and its timer runs the registration check.
-                    Launch.Show()
+                    launchForm = JalleTix.My.MyProject.Forms.FormLaunch
+                    launchForm.Show()
                     Dim until = Now.AddSeconds(90)
-                    While (Launch.Form1Instances.Count = 0 OrElse Not Launch.Form1Instances(0).Visible) AndAlso Now < until
+                    While (launchForm.Form1Instances.Count = 0 OrElse Not launchForm.Form1Instances(0).Visible) AndAlso Now < until
                         Application.DoEvents()
                         Threading.Thread.Sleep(10)
                     End While

@@ -321,8 +321,10 @@ Namespace DevExpress.XtraRichEdit
             Quietly(Sub() SelectRange(start, length))
         End Sub
 
-        ''' <summary>Raises ContentChanged, or, inside BeginUpdate/EndUpdate, once at EndUpdate.</summary>
+        ''' <summary>Raises ContentChanged, or, inside BeginUpdate/EndUpdate, once at EndUpdate. The RichTextBox's own
+        ''' undo history, which nothing uses, is emptied so that it does not grow.</summary>
         Private Sub ContentWasChanged()
+            Box.ClearUndo()
             modifiedValue = True
             If updateLevel > 0 Then
                 contentPending = True
@@ -888,6 +890,7 @@ Namespace DevExpress.XtraRichEdit
             Quietly(Sub()
                         Dim expected As Integer = If(models Is Nothing, -1, models.Sum(Function(p) p.Text.Length) + models.Count - 1)
                         Box.Rtf = If(rtf, RtfFormat.Build(models))
+                        Box.ClearUndo()
                         textCache = Nothing
                         If PlainText.EndsWith(vbLf) AndAlso (expected < 0 OrElse TextLength > expected) Then
                             SelectRange(TextLength - 1, 1)
