@@ -100,7 +100,7 @@ Public NotInheritable Class UI
                 CType(f, FormSchool).ButtonContinue.PerformClick()
             ElseIf f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
                 Dim buttons = f.Controls.OfType(Of Button).ToList
-                Messages.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Control).Where(Function(c) Not TypeOf c Is Button).Select(Function(c) c.Text)))
+                Messages.Add(f.Text & ": " & CStr(Field(f, "msgbox_text")))
                 Dim want = If(answers.Count > 0, answers.Dequeue, "")
                 Dim pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = want)
                 If pick Is Nothing Then pick = buttons.FirstOrDefault

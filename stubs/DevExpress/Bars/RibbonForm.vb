@@ -7,6 +7,24 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Private ribbonValue As RibbonControl
         Private statusBarValue As RibbonStatusBar
+        ' Mono on X without a window manager never activates a window: a form shown without having
+        ' been activated raises Activated just before Shown, as Windows does.
+        Private WasActivated As Boolean
+
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            WasActivated = False
+            MyBase.OnLoad(e)
+        End Sub
+
+        Protected Overrides Sub OnActivated(ByVal e As EventArgs)
+            WasActivated = True
+            MyBase.OnActivated(e)
+        End Sub
+
+        Protected Overrides Sub OnShown(ByVal e As EventArgs)
+            If Not WasActivated Then OnActivated(EventArgs.Empty)
+            MyBase.OnShown(e)
+        End Sub
 
         Public Property AllowFormGlass As DevExpress.Utils.DefaultBoolean
 
