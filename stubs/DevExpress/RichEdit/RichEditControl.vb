@@ -532,7 +532,11 @@ Namespace DevExpress.XtraRichEdit
                                       Return If(isEnd, start + text.Length, start)
                                   End Function
                         Dim newStart As Integer = map(selStart, False)
-                        SelectRange(newStart, map(selEnd, True) - newStart)
+                        If typing Then
+                            SelectRange(start + text.Length, 0)
+                        Else
+                            SelectRange(newStart, map(selEnd, True) - newStart)
+                        End If
                     End Sub)
             pendingFormat = Nothing
             If record IsNot Nothing Then record.SelectionAfter = New Point(Box.SelectionStart, SelLength)
