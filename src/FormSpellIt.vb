@@ -80,7 +80,7 @@ Partial Public Class FormSpellIt
         ' The alternates count feeds the spoken cancel check.
         recspell.MaxAlternates = 10
 
-        Form1.BarEditItemSpeechInfo.EditValue = "Spell your word..."
+        CType(Owner, Form1).BarEditItemSpeechInfo.EditValue = "Spell your word..."
 
         'ADD MY OWN PARSING FUNCTION
         AddHandler recspell.SpeechRecognized, AddressOf recspell_SpeechRecognized

@@ -632,12 +632,15 @@ Namespace DevExpress.XtraRichEdit
                             Dim currentLength As Integer = If(undoing, record.NewLength, record.OldLength)
                             Dim current As List(Of TextRun) = ReadRuns(record.Start, currentLength)
                             Dim currentParagraphs As New List(Of ParagraphInfo)(Paragraphs)
+                            Dim currentSelection As New Point(Box.SelectionStart, SelLength)
                             WriteRuns(record.Start, currentLength, If(undoing, record.OldRuns, record.NewRuns))
                             Paragraphs = New List(Of ParagraphInfo)(If(undoing, record.ParagraphsBefore, record.ParagraphsAfter))
                             SyncParagraphs()
                             If undoing Then
                                 record.NewRuns = current
                                 record.ParagraphsAfter = currentParagraphs
+                                ' Redo restores the selection that Undo found, so an Undo and Redo pair changes nothing.
+                                record.SelectionAfter = currentSelection
                             End If
                             Dim restoredLength As Integer = If(undoing, record.OldLength, record.NewLength)
                             ShowAlignment(ParagraphIndexAt(record.Start), ParagraphIndexAt(record.Start + restoredLength))
