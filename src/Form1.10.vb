@@ -236,8 +236,8 @@ Partial Public Class Form1
                 Dim quotechar As String = """"
                 Dim endquotechar As String = """"
                 If selvalue = "quotethat" And My.Settings.OptionCurlyQuotes = True Then
-                    quotechar = "“"
-                    endquotechar = "”"
+                    quotechar = ChrW(8220)
+                    endquotechar = ChrW(8221)
                 ElseIf selvalue = "singlequotethat" And My.Settings.OptionCurlyQuotes = True Then
                     quotechar = "‘"
                     endquotechar = "’"

@@ -265,9 +265,9 @@ Partial Public Class Form1
         ' relies on a single Undo removing the last entered item.
         SetUndoPoint()
         richEditControl.ScrollToCaret()
-        ' LastSpoken keeps the leading space. AddToBlockList trims the text and splits it on
-        ' spaces, so the space does no harm there.
-        LastSpoken = replacementtext
+        ' LastSpoken is kept without the leading space, so "select that" finds the phrase as
+        ' whole words and selects it without the space before it.
+        LastSpoken = Trim(replacementtext)
         BarEditItemSpeechInfo.EditValue = replacementtext
         PlayClick()
 
@@ -300,7 +300,7 @@ Partial Public Class Form1
         ' now for each part, add a line to FormLaunch.blocklist
         For Each s In Parts
             If Trim(s) <> "" Then
-                If Not FormLaunch.BlockList.Contains(Trim(s)) Then
+                If Not FormLaunch.BlockList.Cast(Of String).Contains(Trim(s)) Then
                     FormLaunch.BlockList.Add(Trim(s))
                 End If
             End If

@@ -135,7 +135,8 @@ Namespace System.Speech.Recognition
         ''' </summary>
         Private Function Recognize(ByVal utterance As String) As RecognitionResult
             Dim words As String() = SplitWords(utterance.Trim().TrimEnd(EndPunctuation))
-            If words.Length = 0 Then Return Nothing
+            ' A phrase of punctuation alone (".", ",") is no command but is still dictation.
+            If SplitWords(utterance).Length = 0 Then Return Nothing
             For Each grammar As Grammar In loadedGrammars
                 If grammar.Enabled AndAlso Not TypeOf grammar Is DictationGrammar Then
                     Dim root As SemanticFrame = grammar.Match(words)
