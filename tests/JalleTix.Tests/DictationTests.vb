@@ -40,13 +40,9 @@ Public Class DictationTests
         Assert.True(UI.Run(Function() ed.BarButtonItemDictation.Down))
     End Sub
 
-    ' One utterance. Speech counts only while the window is active; under Xvfb there is no window
-    ' manager, so Activate() brings no activation message, and the Activated event it would bring
-    ' is raised here instead.
+    ' Each line is one utterance to the editor's recognizer (heard only while the window is active).
     Private Sub Say(ByVal ParamArray lines() As String)
         For Each line In lines
-            UI.Run(Sub() ed.Activate())
-            If Not UI.Run(Function() CBool(UI.Field(ed, "FormActive"))) Then UI.Call(ed, "OnActivated", EventArgs.Empty)
             UI.Run(Sub() ed.recognizer.EmulateRecognize(line))
         Next
     End Sub
