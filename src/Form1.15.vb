@@ -40,7 +40,7 @@ Partial Public Class Form1
         Dim rightone As Integer
 
         'first look for all occurances of the string and put them in an array
-        Dim ss As String = Trim(SearchString) ' LastSpoken starts with the space EnterRecognizedText put before it
+        Dim ss As String = SearchString
         ' Only the visible pages are searched, so a closer hit scrolled out of view is not found.
         Dim r1 As DocumentRange = richEditControl.ActiveView.GetVisiblePagesRange()
         Dim rngs1 As DocumentRange() = DirectCast(richEditControl.Document, SubDocument).FindAll(ss, SearchOptions.WholeWord, r1)

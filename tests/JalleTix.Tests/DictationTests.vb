@@ -122,6 +122,8 @@ Public Class DictationTests
         Assert.True(Font().Bold AndAlso Font().Italic)
         Say("uppercase that", "quote that")
         Assert.Equal("Alpha " & ChrW(8220) & "BETA" & ChrW(8221) & " gamma", Text())
+        Assert.Equal(12, Caret())
+        Doc(Text(), 6, 6)
         Say("cut that")
         Assert.Equal("Alpha  gamma", Text())
         Say("paste that")
