@@ -342,7 +342,7 @@ Partial Public Class Form1
             BarButtonItemDictation.LargeGlyph = Me.ribbonImageCollectionLarge.Images(11)
             NowListening = False
             BarButtonItemDictation.Down = False
-            FormSpeechSetup.ShowDialog()
+            FormSpeechSetup.ShowDialog(Me)
             Exit Sub
         End If
         ' The Down state has already toggled when this runs, so Down means the user just turned

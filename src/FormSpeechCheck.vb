@@ -361,7 +361,7 @@ Public Class FormSpeechCheck
     End Sub
 
     Private Sub CheckOSSupported()
-        If Not Form1.SupportedOS Then
+        If Not CType(Owner, Form1).SupportedOS Then
             LabelInstructions.Text = "Sorry, but Speech Recognition is not available in this version of Windows. You need to install JalleTix on a computer with Windows Vista or later."
             LabelTitle.Text = "Speech Recognition Error."
             ButtonOK.Enabled = False
@@ -374,7 +374,7 @@ Public Class FormSpeechCheck
     End Sub
 
     Private Sub CheckCultureSupported()
-        If Not Form1.SupportedCulture Then
+        If Not CType(Owner, Form1).SupportedCulture Then
             LabelInstructions.Text = "Speech Recognition is not available for the current language settings." & vbNewLine & vbNewLine & _
             "The Language setting for Speech Recognition in the Windows Control Panel must first " & _
             "be set to 'English - US'. If 'English - US' is available for your system, " & _
@@ -430,9 +430,9 @@ Public Class FormSpeechCheck
         If CurrentStep = 0 Then
             ' When either check fails, CurrentStep stays at 0 and OK is disabled, so the test
             ' cannot start.
-            If Not Form1.SupportedOS Then
+            If Not CType(Owner, Form1).SupportedOS Then
                 CheckOSSupported()
-            ElseIf Not Form1.SupportedCulture Then
+            ElseIf Not CType(Owner, Form1).SupportedCulture Then
                 CheckCultureSupported()
             Else
                 CurrentStep = CurrentStep + 1

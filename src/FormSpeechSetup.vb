@@ -35,7 +35,7 @@ Public Class FormSpeechSetup
     End Sub
 
     Private Sub ButtonTest_Click(sender As Object, e As EventArgs) Handles ButtonTest.Click
-        FormSpeechCheck.ShowDialog()
+        FormSpeechCheck.ShowDialog(Owner)
     End Sub
 
   
