@@ -158,7 +158,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BarButtonSpeechTest_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonSpeechTest.ItemClick
-        FormSpeechCheck.ShowDialog()
+        FormSpeechCheck.ShowDialog(Me)
     End Sub
 
     Private Sub richEditControl_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles richEditControl.DragEnter

@@ -245,6 +245,15 @@ Public Class SpeechToolTests
                    End Sub)
             WaitFor(Function() Not setup.Visible AndAlso Not check.Visible, "dialogs closed")
             AssertDictationStarts(ed)
+            ' From System Settings it checks the same window, so OK passes step 0 and cancelling then asks.
+            Dim before = UI.Messages.Count
+            UI.WhenShown(Of FormSpeechCheck)(Sub(f)
+                                                 f.ButtonOK.PerformClick()
+                                                 UI.Answer("Yes")
+                                                 f.ButtonCancel.PerformClick()
+                                             End Sub)
+            UI.Run(Sub() ed.BarButtonSpeechTest.PerformClick())
+            Assert.Equal({"Speech Recognition Check: "}, UI.Messages.Skip(before).ToArray)
         Finally
             CloseDialogs(check, setup)
             UI.Run(Sub() Settings.ShowInitSpeech = showInit)
