@@ -301,8 +301,16 @@ Public Class SpeechToolTests
             Assert.Equal({folder, "Raga", CStr(Not CBool(saved(2)))}, shown)
             Assert.Equal({"Save Options: "}, UI.Messages.Skip(before).ToArray)
             Assert.Equal(folder, UI.Run(Function() Settings.DefaultDirectory))
-            ' The ribbon's confidence level is saved as it changes.
+            ' The ribbon's confidence level is saved as it changes, and a new window shows it.
             UI.Run(Sub() ed.BarEditItemConfidenceLevel.EditValue = 73)
+            Dim count = UI.Run(Function() UI.Launch.Form1Instances.Count)
+            UI.Run(Sub() ed.BarButtonItemNew.PerformClick())
+            WaitFor(Function() UI.Launch.Form1Instances.Count > count AndAlso UI.Launch.Form1Instances.Last.Visible, "a new window")
+            UI.Pump(300)
+            Dim second = UI.Run(Function() UI.Launch.Form1Instances.Last)
+            Dim shownLevel = UI.Run(Function() CInt(second.BarEditItemConfidenceLevel.EditValue))
+            UI.Run(Sub() second.Close())
+            Assert.Equal(73, shownLevel)
             Assert.Equal(73, UI.Run(Function() Settings.ConfidenceLevel))
         Finally
             UI.Run(Sub()

@@ -292,7 +292,7 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
 
-        ''' <summary>The value shown; a change raises EditValueChanged.</summary>
+        ''' <summary>The value shown; a change raises EditValueChanged, except while the ribbon is initialized (the designer's values).</summary>
         Public Property EditValue As Object
             Get
                 Return currentValue
@@ -301,7 +301,7 @@ Namespace DevExpress.XtraBars
                 If Object.Equals(value, currentValue) Then Return
                 currentValue = value
                 OnChanged()
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                If Ribbon Is Nothing OrElse Not Ribbon.initializing Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
 

@@ -131,7 +131,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Private ReadOnly headerViews As New List(Of Control)
         Private selectedPageValue As RibbonPage
         Private toolbarLocationValue As RibbonQuickAccessToolbarLocation
-        Private initializing As Boolean
+        Friend initializing As Boolean
 
         Public Event SelectedPageChanged As EventHandler
         Public Event ShowCustomizationMenu As RibbonCustomizationMenuEventHandler
