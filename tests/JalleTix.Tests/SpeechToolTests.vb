@@ -120,8 +120,7 @@ Public Class SpeechToolTests
         SetTextAndSelect(ed, "Some Zqxdicword text", "Zqxdicword")
         Dim before = UI.Messages.Count
         UI.Run(Sub() ed.BarButtonItemDictionary.PerformClick())
-        ' (Mono's message box draws its text, so only its title is collected.)
-        Assert.Equal({"Speech Dictionary: "}, UI.Messages.Skip(before).ToArray)
+        Assert.Equal({"Speech Dictionary: Add or remove a word in the Speech Dictionary." & vbCrLf & vbCrLf & "Word: ""Zqxdicword"""}, UI.Messages.Skip(before).ToArray)
     End Sub
 
     <Fact>
@@ -144,7 +143,7 @@ Public Class SpeechToolTests
                            Assert.Equal(2, list2.ProgressBarControl1.Position)
                        End Sub)
                 WaitFor(Function() Not list2.Visible, "FormList2 closed")
-                Assert.Equal({"Speech Dictionary: "}, UI.Messages.Skip(before).ToArray)
+                Assert.Equal({"Speech Dictionary: The Speech Dictionary has been updated."}, UI.Messages.Skip(before).ToArray)
                 Assert.Equal(Not removing, words.All(Function(w) LexiconWords.Contains(w)))
             Next
             Assert.False(words.Any(Function(w) LexiconWords.Contains(w)))
@@ -253,7 +252,7 @@ Public Class SpeechToolTests
                                                  f.ButtonCancel.PerformClick()
                                              End Sub)
             UI.Run(Sub() ed.BarButtonSpeechTest.PerformClick())
-            Assert.Equal({"Speech Recognition Check: "}, UI.Messages.Skip(before).ToArray)
+            Assert.Equal({"Speech Recognition Check: Are you sure want to cancel? The Speech Recognition test is not completed."}, UI.Messages.Skip(before).ToArray)
         Finally
             CloseDialogs(check, setup)
             UI.Run(Sub() Settings.ShowInitSpeech = showInit)
@@ -299,7 +298,7 @@ Public Class SpeechToolTests
             Dim before = UI.Messages.Count
             UI.Run(Sub() ed.bvButtonOptions.PerformClick())
             Assert.Equal({folder, "Raga", CStr(Not CBool(saved(2)))}, shown)
-            Assert.Equal({"Save Options: "}, UI.Messages.Skip(before).ToArray)
+            Assert.Equal({"Save Options: Do you want to save your changes?"}, UI.Messages.Skip(before).ToArray)
             Assert.Equal(folder, UI.Run(Function() Settings.DefaultDirectory))
             ' The ribbon's confidence level is saved as it changes, and a new window shows it.
             UI.Run(Sub() ed.BarEditItemConfidenceLevel.EditValue = 73)
@@ -364,7 +363,7 @@ Public Class SpeechToolTests
                      Assert.True(b.Visible)
                      b.ButtonOK.PerformClick()
                  End Sub)
-            Assert.Equal({"Cancel Changes?: "}, UI.Messages.Skip(before).ToArray)
+            Assert.Equal({"Cancel Changes?: Do you want to cancel without saving your changes?"}, UI.Messages.Skip(before).ToArray)
             Assert.DoesNotContain("zqxblocka", IO.File.ReadAllLines(file))
             Assert.Equal(originalList, blockList())
         Finally
@@ -386,7 +385,7 @@ Public Class SpeechToolTests
                    ed.bvButtonHelp.PerformClick()
                    ed.BarButtonItemSmallVideos.PerformClick()
                End Sub)
-        Assert.Equal({"JalleTix: ", "JalleTix: "}, UI.Messages.Skip(before).ToArray)
+        Assert.Equal({"JalleTix: Sorry, the JalleTix Help file could not be found.", "JalleTix: Sorry, could not access the internet."}, UI.Messages.Skip(before).ToArray)
         Dim version As String = Nothing
         UI.WhenShown(Of FormAbout)(Sub(f)
                                        version = f.LabelVersion.Text
