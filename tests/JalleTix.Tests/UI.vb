@@ -69,7 +69,7 @@ Public NotInheritable Class UI
         uiThread.SetApartmentState(Threading.ApartmentState.STA)
         uiThread.IsBackground = True
         uiThread.Start()
-        If Not ready.WaitOne(120000) OrElse Errors.Count > 0 Then Throw New Exception("the program did not start: " & String.Join(vbLf, Errors) & String.Join(vbLf, Messages))
+        If Not ready.WaitOne(120000) OrElse Errors.Count > 0 Then Throw New Exception("the program did not start: " & String.Join(vbLf, Errors) & String.Join(vbLf, Messages) & " last seen " & seen & " now " & Now.ToString("HH:mm:ss.fff"))
     End Sub
 
     Private Shared ReadOnly handlers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
@@ -87,7 +87,10 @@ Public NotInheritable Class UI
     End Sub
 
     ' Continues the trial dialog at start and answers message boxes, which would block a test.
+    Private Shared seen As String = ""
+
     Private Shared Sub Watch()
+        seen = Now.ToString("HH:mm:ss.fff") & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & If(f.Visible, "+", "-")))
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             Dim handler As KeyValuePair(Of Type, Action(Of Form)) = Nothing
             SyncLock handlers
