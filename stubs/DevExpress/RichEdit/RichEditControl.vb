@@ -322,8 +322,10 @@ Namespace DevExpress.XtraRichEdit
             Quietly(Sub() SelectRange(start, length))
         End Sub
 
-        ''' <summary>Raises ContentChanged, or, inside BeginUpdate/EndUpdate, once at EndUpdate.</summary>
+        ''' <summary>Raises ContentChanged, or, inside BeginUpdate/EndUpdate, once at EndUpdate. The RichTextBox's own
+        ''' undo history, which nothing uses, is emptied so that it does not grow.</summary>
         Private Sub ContentWasChanged()
+            Box.ClearUndo()
             modifiedValue = True
             If updateLevel > 0 Then
                 contentPending = True
@@ -558,7 +560,11 @@ Namespace DevExpress.XtraRichEdit
                                       Return If(isEnd, start + text.Length, start)
                                   End Function
                         Dim newStart As Integer = map(selStart, False)
-                        SelectRange(newStart, map(selEnd, True) - newStart)
+                        If typing Then
+                            SelectRange(start + text.Length, 0)
+                        Else
+                            SelectRange(newStart, map(selEnd, True) - newStart)
+                        End If
                     End Sub)
             pendingFormat = Nothing
             If record IsNot Nothing Then record.SelectionAfter = New Point(Box.SelectionStart, SelLength)
@@ -660,12 +666,15 @@ Namespace DevExpress.XtraRichEdit
                             Dim currentLength As Integer = If(undoing, record.NewLength, record.OldLength)
                             Dim current As List(Of TextRun) = ReadRuns(record.Start, currentLength)
                             Dim currentParagraphs As New List(Of ParagraphInfo)(Paragraphs)
+                            Dim currentSelection As New Point(Box.SelectionStart, SelLength)
                             WriteRuns(record.Start, currentLength, If(undoing, record.OldRuns, record.NewRuns))
                             Paragraphs = New List(Of ParagraphInfo)(If(undoing, record.ParagraphsBefore, record.ParagraphsAfter))
                             SyncParagraphs()
                             If undoing Then
                                 record.NewRuns = current
                                 record.ParagraphsAfter = currentParagraphs
+                                ' Redo restores the selection that Undo found, so an Undo and Redo pair changes nothing.
+                                record.SelectionAfter = currentSelection
                             End If
                             Dim restoredLength As Integer = If(undoing, record.OldLength, record.NewLength)
                             ShowAlignment(ParagraphIndexAt(record.Start), ParagraphIndexAt(record.Start + restoredLength))
@@ -955,6 +964,7 @@ Namespace DevExpress.XtraRichEdit
             Quietly(Sub()
                         Dim expected As Integer = If(models Is Nothing, -1, models.Sum(Function(p) p.Text.Length) + models.Count - 1)
                         Box.Rtf = If(rtf, RtfFormat.Build(models))
+                        Box.ClearUndo()
                         textCache = Nothing
                         If PlainText.EndsWith(vbLf) AndAlso (expected < 0 OrElse TextLength > expected) Then
                             SelectRange(TextLength - 1, 1)
