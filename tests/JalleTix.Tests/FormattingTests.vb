@@ -349,11 +349,8 @@ Public Class FormattingTests
             If f IsNot Nothing Then CloseUnsaved(f)
             If g IsNot Nothing Then CloseUnsaved(g)
             Settings.ToolBarLocation = 0
-            ' the launcher's default instance belongs to the UI thread
-            UI.Run(Sub()
-                       UI.Launch.QuickAccessTBLocation = 0
-                       UI.Launch.QuickAccessTBChanged = False
-                   End Sub)
+            UI.Launch.QuickAccessTBLocation = 0
+            UI.Launch.QuickAccessTBChanged = False
             If before Is Nothing Then IO.File.Delete(file) Else IO.File.WriteAllText(file, before)
         End Try
     End Sub

@@ -857,7 +857,7 @@ Namespace DevExpress.XtraRichEdit
             End While
             Dim word As String = text.Substring(first, wordEnd - first)
             If word.Length < 3 OrElse Not Char.IsUpper(word(0)) OrElse Not Char.IsUpper(word(1)) OrElse Not word.Substring(2).All(AddressOf Char.IsLower) Then Return
-            ReplaceText(first + 1, 1, Char.ToLower(word(1)), typing:=True, raise:=False)
+            ReplaceText(first + 1, 1, Char.ToLower(word(1)), raise:=False)
         End Sub
 
         Friend Sub BackSpace()
