@@ -21,6 +21,11 @@ Namespace My
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
     Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
         If My.Application.SaveMySettingsOnExit Then
+            ' Mono writes a setting still at its default as empty and reads an empty text setting back
+            ' as "" (a new document's fonts), so every value is set again to be written out.
+            For Each value As Global.System.Configuration.SettingsPropertyValue In My.Settings.PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
             My.Settings.Save()
         End If
     End Sub
