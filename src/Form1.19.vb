@@ -191,7 +191,7 @@ Partial Public Class Form1
         ' left to deal with it.
         If richEditControl.Options.Behavior.Drop = DevExpress.XtraRichEdit.DocumentCapability.Enabled Then Exit Sub
         Dim paths() As String = e.Data.GetData(DataFormats.FileDrop)
-        Dim path = paths(0)
+        Dim path = Replace(paths(0), "/", "\")
         Dim bits() As String = Split(path, "\")
         ' This strips the file name to leave the folder. For example, "C:\docs\a.rtf" gives
         ' "C:\docs\".

@@ -253,6 +253,8 @@ Partial Public Class Form1
         fileDialog.FilterIndex = 10
         fileDialog.Multiselect = False
         If fileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' The code takes paths apart at "\", so a "/" path from the dialog is given in that form.
+            fileDialog.FileName = Replace(fileDialog.FileName, "/", "\")
             Dim splitstring As String() = Split(fileDialog.FileName, "\")
             ' Strips the file name and keeps the folder with its trailing backslash. C:\Docs\a.rtf
             ' gives C:\Docs\.
@@ -271,6 +273,8 @@ Partial Public Class Form1
         fileDialog.FilterIndex = 10
         fileDialog.Multiselect = False
         If fileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' The code takes paths apart at "\", so a "/" path from the dialog is given in that form.
+            fileDialog.FileName = Replace(fileDialog.FileName, "/", "\")
             Dim splitstring As String() = Split(fileDialog.FileName, "\")
             FormLaunch.DefaultLoadPath = Replace(fileDialog.FileName, splitstring(UBound(splitstring)), "")
             DoLoadCommand(fileDialog.FileName, False)
@@ -332,6 +336,7 @@ Partial Public Class Form1
             Catch ex As Exception
                 MessageBox.Show("Error opening file. " & ex.Message, "JalleTix", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 MyCreateNewDocument()
+                Exit Sub
             End Try
             If Not opencopy Then
                 MyInitLoadedFile()

@@ -224,6 +224,8 @@ Partial Public Class Form1
         End If
         ' Show Save dialog
         If (SaveDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
+            ' The code takes paths apart at "\", so a "/" path from the dialog is given in that form.
+            SaveDialog.FileName = Replace(SaveDialog.FileName, "/", "\")
             ' Text, HTML, web archive and e-book (3, 4, 5, 9) get the data-loss warning. No or
             ' Cancel leaves without saving anything.
             If (SaveDialog.FilterIndex = 3 Or SaveDialog.FilterIndex = 4 Or SaveDialog.FilterIndex = 5 Or SaveDialog.FilterIndex = 9) Then

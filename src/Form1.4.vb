@@ -104,7 +104,7 @@ Partial Public Class Form1
                 MessageBox.Show("Error opening file. " & ex.Message, "JalleTix", MessageBoxButtons.OK, ics)
                 ' If loading fails, an empty untitled document is shown instead.
                 MyCreateNewDocument()
-                Exit Try
+                Exit Sub
             End Try
 
             'Setup file and init other stuff if opening saved file else setup for new doc

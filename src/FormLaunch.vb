@@ -595,7 +595,7 @@ Public Class FormLaunch
             Dim backups = From chkFile In Directory.EnumerateFiles(BackupPath, "*", SearchOption.TopDirectoryOnly) Select New With {.curFile = chkFile}
             Dim fpath() As String
             For Each caught In backups
-                fpath = Split(expression:=caught.curFile, delimiter:="\")
+                fpath = Split(expression:=Replace(caught.curFile, "/", "\"), delimiter:="\")
                 backupfiles.Add(fpath(UBound(fpath))) 'get filename only and load that
             Next
 

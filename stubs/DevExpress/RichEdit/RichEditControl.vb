@@ -1016,7 +1016,6 @@ Namespace DevExpress.XtraRichEdit
             End Select
             Me.fileName = fileName
             fileFormat = format
-            modifiedValue = False
         End Sub
 
         ''' <summary>Saves to the file the document came from or was last saved to; asks for a file otherwise.</summary>
@@ -1030,6 +1029,8 @@ Namespace DevExpress.XtraRichEdit
                 Else
                     SaveFile(fileName, fileFormat)
                 End If
+                ' Document.SaveDocument (a save, or a backup copy) leaves Modified to the caller; this save clears it.
+                modifiedValue = False
                 Return True
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Save Document", MessageBoxButtons.OK, MessageBoxIcon.Error)
