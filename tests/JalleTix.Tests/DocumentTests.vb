@@ -150,7 +150,7 @@ Public Class DocumentTests
         Dim h = NewWindow()
         UI.Messages.Clear()
         UI.Call(h, "DoLoadCommand", folder & "\missing.rtf", False)
-        Assert.Equal({"JalleTix: "}, UI.Messages)
+        Assert.Contains(UI.Messages, Function(m) m.StartsWith("JalleTix: Error opening file."))
         Assert.StartsWith("Document", Title(h))
         Assert.False(CBool(UI.Field(h, "SavedBefore")))
     End Sub
@@ -291,7 +291,7 @@ Public Class DocumentTests
         AnswerDialog(Replace(folder, "\", "/") & "/d", 3)
         UI.Answer("No")
         UI.Run(Sub() f.BarButtonItemSaveAs.PerformClick())
-        Assert.Equal({"Save Document: "}, UI.Messages)
+        Assert.Contains(UI.Messages, Function(m) m.StartsWith("Save Document: ") AndAlso m.Contains("Some information may be lost."))
         Assert.False(IO.File.Exists(folder & "\d.txt"))
         Assert.Equal("c.rtf - JalleTix", Title(f))
         AnswerDialog(Replace(folder, "\", "/") & "/d", 3)
@@ -478,7 +478,7 @@ Public Class DocumentTests
         UI.Call(launch, "CheckForBackups")
         Assert.Equal("Rescued text.", IO.File.ReadAllText(folder & "\" & name))
         Assert.False(IO.File.Exists(backup))
-        Assert.Equal({"Backup Documents: "}, UI.Messages)
+        Assert.Contains(UI.Messages, Function(m) m.StartsWith("Backup Documents: ") AndAlso m.Contains(folder))
     End Sub
 
 End Class
