@@ -78,17 +78,22 @@ Public Class DocumentTests
         Return UI.Run(Function() f.Text)
     End Function
 
-    ''' <summary>Answers the next dialog of Mono's own (a form type a test cannot name): a file dialog
-    ''' gets this name and type (1-based, as FilterIndex) and its Save/Open button; others close.</summary>
-    Private Shared Sub AnswerDialog(ByVal name As String, Optional ByVal type As Integer = 1)
-        Threading.Tasks.Task.Run(
-            Sub()
+    ''' <summary>Answers the next dialog of Mono's own (a form type a test cannot name) once it has stood a
+    ''' second with no message box over it: a file dialog gets this name and type (1-based, as FilterIndex)
+    ''' and its Save/Open button; another dialog closes. The task tells whether a dialog came.</summary>
+    Private Shared Function AnswerDialog(ByVal name As String, Optional ByVal type As Integer = 1, Optional ByVal formType As String = "DialogForm") As Threading.Tasks.Task(Of Boolean)
+        Return Threading.Tasks.Task.Run(
+            Function()
+                Dim seen As Date = Nothing
                 For i = 1 To 300
-                    Threading.Thread.Sleep(50)
+                    Threading.Thread.Sleep(100)
                     If UI.Run(Function()
-                                  Dim form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType.Name = "DialogForm")
-                                  If form Is Nothing Then Return False
-                                  Dim dialog = UI.Field(form, "owner")
+                                  Dim open = Application.OpenForms.Cast(Of Form).ToList
+                                  Dim form = open.FirstOrDefault(Function(x) x.Visible AndAlso x.GetType.Name = formType)
+                                  If form Is Nothing OrElse open.Any(Function(x) x.GetType.Name = "MessageBoxForm") Then Return False
+                                  If seen = Nothing Then seen = Now
+                                  If Now < seen.AddSeconds(1) Then Return False
+                                  Dim dialog = If(formType = "DialogForm", UI.Field(form, "owner"), Nothing)
                                   If TypeOf dialog Is FileDialog AndAlso name IsNot Nothing Then
                                       CType(UI.Field(dialog, "fileTypeComboBox"), ComboBox).SelectedIndex = type - 1
                                       CType(UI.Field(dialog, "fileNameComboBox"), ComboBox).Text = name
@@ -97,10 +102,11 @@ Public Class DocumentTests
                                       form.Close()
                                   End If
                                   Return True
-                              End Function) Then Exit For
+                              End Function) Then Return True
                 Next
-            End Sub)
-    End Sub
+                Return False
+            End Function)
+    End Function
 
     <Fact>
     Public Sub NewOpensAnUntitledWindowWithTheDefaultStyleSet()
@@ -276,8 +282,9 @@ Public Class DocumentTests
         Dim f = NewWindow()
         Type(f, "Gamma text.")
         ' never saved: Save goes to Save As; the dialog's own path uses "/"
-        AnswerDialog(Replace(folder, "\", "/") & "/c", 2)
+        Dim answered = AnswerDialog(Replace(folder, "\", "/") & "/c", 2)
         UI.Run(Sub() f.BarButtonItemSave.PerformClick())
+        Assert.True(answered.Result)
         Dim c = folder & "\c.rtf"
         Assert.StartsWith("{\rtf", IO.File.ReadAllText(c))
         Assert.Equal("c.rtf - JalleTix", Title(f))
@@ -438,16 +445,16 @@ Public Class DocumentTests
     Public Sub PrintAndPrintPreviewShowTheirDialogs()
         Dim f = NewWindow()
         Type(f, "Printed text.")
-        Dim shown = False
-        UI.WhenShown(Of PrintPreviewDialog)(Sub(d)
-                                                shown = True
-                                                d.Close()
-                                            End Sub)
-        UI.Run(Sub() f.bvButtonPrintPreview.PerformClick())
-        Assert.True(shown)
         UI.Messages.Clear()
-        AnswerDialog(Nothing)
+        Dim preview = AnswerDialog(Nothing, formType:="PrintPreviewDialog")
+        UI.Run(Sub() f.bvButtonPrintPreview.PerformClick())
+        Assert.True(preview.Result)
+        ' with no printer installed here, Mono's preview says so
+        Assert.All(UI.Messages, Sub(m) Assert.StartsWith("Error: No printers", m))
+        UI.Messages.Clear()
+        Dim printing = AnswerDialog(Nothing)
         UI.Run(Sub() f.bvButtonPrint.PerformClick())
+        Assert.True(printing.Result)
         Assert.Empty(UI.Messages)
         Assert.Empty(UI.Errors)
     End Sub
