@@ -682,7 +682,7 @@ Public Class FormLaunch
         ' stays "New".
         For i = 1 To UBound(strarray)
             If LCase(strarray(i)).StartsWith("c:\") OrElse strarray(i).StartsWith("/") Then
-                fname = strarray(i)
+                fname = Replace(strarray(i), "/", "\")
                 Exit For
             End If
         Next

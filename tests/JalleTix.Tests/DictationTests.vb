@@ -11,6 +11,7 @@ Public Class DictationTests
     Public Sub New()
         rich = UI.Run(Function() CType(UI.Field(ed, "_richEditControl"), DevExpress.XtraRichEdit.RichEditControl))
         showSetup = UI.Run(Function() JalleTix.My.Settings.ShowInitSpeech)
+        UI.Run(Sub() rich.Document.Replace(rich.Document.Range, ""))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
