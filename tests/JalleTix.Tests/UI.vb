@@ -33,21 +33,26 @@ Public NotInheritable Class UI
         Dim ready As New Threading.ManualResetEvent(False)
         uiThread = New Threading.Thread(
             Sub()
-                Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
-                AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
-                marshal = New Control
-                marshal.CreateControl()
-                ' A UI timer does not tick inside another timer's modal dialog here, so a
-                ' background thread posts the dialog check instead.
-                Dim watcher As New Threading.Thread(
-                    Sub()
-                        Do
-                            Threading.Thread.Sleep(100)
-                            marshal.BeginInvoke(New MethodInvoker(AddressOf Watch))
-                        Loop
-                    End Sub) With {.IsBackground = True}
-                watcher.Start()
                 Try
+                    Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+                    AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
+                    marshal = New Control
+                    marshal.CreateControl()
+                    Dim handle = marshal.Handle
+                    ' A UI timer does not tick inside another timer's modal dialog here, so a
+                    ' background thread posts the dialog check instead.
+                    Dim watcher As New Threading.Thread(
+                        Sub()
+                            Do
+                                Try
+                                    marshal.BeginInvoke(New MethodInvoker(AddressOf Watch))
+                                Catch ex As Exception
+                                    seen = ex.Message
+                                End Try
+                                Threading.Thread.Sleep(100)
+                            Loop
+                        End Sub) With {.IsBackground = True}
+                    watcher.Start()
                     ' The launcher hides itself and its timer runs the registration check.
                     launchForm = JalleTix.My.MyProject.Forms.FormLaunch
                     launchForm.Show()
