@@ -40,7 +40,7 @@ Public Class SpeechToolTests
     Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal what As String)
         Dim until = Now.AddSeconds(20)
         While Not UI.Run(condition)
-            If Now > until Then Throw New TimeoutException(what)
+            If Now > until Then Throw New TimeoutException(what & ", forms: " & CStr(UI.Field(GetType(UI), "seen")))
             Threading.Thread.Sleep(50)
         End While
     End Sub

@@ -93,14 +93,19 @@ Public NotInheritable Class UI
 
     ' Continues the trial dialog at start and answers message boxes, which would block a test.
     Private Shared seen As String = ""
+    ' Forms that were visible at the last check: a handler waits one check, so that a dialog being
+    ' shown has entered its modal loop (a Close before that is lost).
+    Private Shared shownBefore As New HashSet(Of Form)
 
     Private Shared Sub Watch()
         seen = Now.ToString("HH:mm:ss.fff") & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & If(f.Visible, "+", "-")))
+        Dim wasShown = shownBefore
+        shownBefore = New HashSet(Of Form)(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible))
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             Dim handler As KeyValuePair(Of Type, Action(Of Form)) = Nothing
             SyncLock handlers
                 handler = handlers.FirstOrDefault(Function(h) h.Key Is f.GetType)
-                If handler.Value IsNot Nothing AndAlso f.Visible Then handlers.Remove(handler) Else handler = Nothing
+                If handler.Value IsNot Nothing AndAlso f.Visible AndAlso wasShown.Contains(f) Then handlers.Remove(handler) Else handler = Nothing
             End SyncLock
             If handler.Value IsNot Nothing Then
                 handler.Value.Invoke(f)
