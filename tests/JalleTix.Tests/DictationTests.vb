@@ -9,7 +9,7 @@ Public Class DictationTests
     Private ReadOnly showSetup As Boolean
 
     Public Sub New()
-        rich = UI.Run(Function() CType(UI.Field(ed, "_richEditControl"), DevExpress.XtraRichEdit.RichEditControl))
+        rich = UI.RichEdit(ed)
         showSetup = UI.Run(Function() JalleTix.My.Settings.ShowInitSpeech)
         UI.Run(Sub() rich.Document.Replace(rich.Document.Range, ""))
     End Sub

@@ -22,7 +22,7 @@ Public Class DocumentTests
     Public Sub Dispose() Implements IDisposable.Dispose
         UI.Run(Sub()
                    For Each f In UI.Launch.Form1Instances.Except(windowsBefore).ToList
-                       Rich(f).Modified = False
+                       UI.RichEdit(f).Modified = False
                        f.Close()
                    Next
                    UI.Launch.MRUFiles.Clear()
@@ -39,10 +39,6 @@ Public Class DocumentTests
             Return JalleTix.My.MySettings.Default
         End Get
     End Property
-
-    Private Shared Function Rich(ByVal f As Form1) As DevExpress.XtraRichEdit.RichEditControl
-        Return CType(UI.Field(f, "_richEditControl"), DevExpress.XtraRichEdit.RichEditControl)
-    End Function
 
     Private Function Make(ByVal name As String, ByVal text As String) As String
         Dim file = folder & "\" & name
@@ -67,11 +63,11 @@ Public Class DocumentTests
     End Function
 
     Private Shared Sub Type(ByVal f As Form1, ByVal text As String)
-        UI.Run(Sub() Rich(f).Document.InsertText(Rich(f).Document.Range.End, text))
+        UI.Run(Sub() UI.RichEdit(f).Document.InsertText(UI.RichEdit(f).Document.Range.End, text))
     End Sub
 
     Private Shared Function TextOf(ByVal f As Form1) As String
-        Return UI.Run(Function() Rich(f).Text.Trim)
+        Return UI.Run(Function() UI.RichEdit(f).Text.Trim)
     End Function
 
     Private Shared Function Title(ByVal f As Form1) As String
@@ -115,11 +111,11 @@ Public Class DocumentTests
                    Assert.True(f.Visible)
                    Assert.Equal("Document" & UI.Launch.DocNumber & ".docx - JalleTix", f.Text)
                    If ed.WindowState = FormWindowState.Normal Then Assert.Equal(New Drawing.Point(ed.Left + 20, ed.Top + 20), f.Location)
-                   Dim normal = Rich(f).Document.ParagraphStyles("Normal")
+                   Dim normal = UI.RichEdit(f).Document.ParagraphStyles("Normal")
                    Assert.Equal(Settings.DefaultBodyFont, normal.FontName)
-                   Assert.NotNull(Rich(f).Document.ParagraphStyles("Heading 1"))
-                   Assert.False(Rich(f).Modified)
-                   Assert.False(Rich(f).CanUndo)
+                   Assert.NotNull(UI.RichEdit(f).Document.ParagraphStyles("Heading 1"))
+                   Assert.False(UI.RichEdit(f).Modified)
+                   Assert.False(UI.RichEdit(f).CanUndo)
                    Assert.False(f.BarButtonItemSave.Enabled)
                    Assert.False(f.bvButtonClose.Enabled)
                End Sub)
@@ -168,8 +164,8 @@ Public Class DocumentTests
         Dim drop = Function(file As String)
                        Dim data As New DataObject(DataFormats.FileDrop, New String() {file})
                        Dim enter As New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
-                       UI.Call(f, "richEditControl_DragEnter", Rich(f), enter)
-                       UI.Call(f, "richEditControl_DragDrop", Rich(f), New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, enter.Effect))
+                       UI.Call(f, "richEditControl_DragEnter", UI.RichEdit(f), enter)
+                       UI.Call(f, "richEditControl_DragDrop", UI.RichEdit(f), New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, enter.Effect))
                        Return enter.Effect
                    End Function
         Assert.Equal(DragDropEffects.None, drop(Replace(folder, "\", "/") & "/picture.png"))
@@ -179,7 +175,7 @@ Public Class DocumentTests
         Assert.Equal("b.txt - JalleTix", Title(f))
         Assert.Equal("Dropped text.", TextOf(f))
         Assert.Equal(folder & "\", UI.Run(Function() UI.Launch.DefaultLoadPath))
-        Assert.Equal(DevExpress.XtraRichEdit.DocumentCapability.Enabled, UI.Run(Function() Rich(f).Options.Behavior.Drop))
+        Assert.Equal(DevExpress.XtraRichEdit.DocumentCapability.Enabled, UI.Run(Function() UI.RichEdit(f).Options.Behavior.Drop))
     End Sub
 
     <Fact>
@@ -263,7 +259,7 @@ Public Class DocumentTests
         UI.Run(Sub() f.BarButtonItemSave.PerformClick())
         Assert.Contains("Saved by the ribbon.", IO.File.ReadAllText(a))
         UI.Run(Sub()
-                   Assert.False(Rich(f).Modified)
+                   Assert.False(UI.RichEdit(f).Modified)
                    Assert.False(f.BarButtonItemSave.Enabled)
                    Assert.False(f.BarButtonItemStatusBarSave.Enabled)
                    Assert.False(f.bvButtonSave.Enabled)

@@ -9,13 +9,9 @@ Public Class FormattingTests
         End Get
     End Property
 
-    Private Shared Function Rich(ByVal f As Form1) As DevExpress.XtraRichEdit.RichEditControl
-        Return CType(UI.Field(f, "_richEditControl"), DevExpress.XtraRichEdit.RichEditControl)
-    End Function
-
     ''' <summary>The text box the editor shows its text in.</summary>
     Private Shared Function Box(ByVal f As Form1) As RichTextBox
-        Return CType(Rich(f).Controls(0), RichTextBox)
+        Return CType(UI.RichEdit(f).Controls(0), RichTextBox)
     End Function
 
     Private Shared Function NewWindow() As Form1
@@ -27,7 +23,7 @@ Public Class FormattingTests
 
     Private Shared Sub CloseUnsaved(ByVal f As Form1)
         UI.Run(Sub()
-                   Rich(f).Modified = False
+                   UI.RichEdit(f).Modified = False
                    f.Close()
                End Sub)
     End Sub
@@ -36,15 +32,15 @@ Public Class FormattingTests
     Private Shared Sub Type(ByVal f As Form1, ByVal text As String)
         For Each c In text
             If c = vbLf Then
-                UI.Call(Rich(f), "BoxKeyDown", Box(f), New KeyEventArgs(Keys.Enter))
+                UI.Call(UI.RichEdit(f), "BoxKeyDown", Box(f), New KeyEventArgs(Keys.Enter))
             Else
-                UI.Call(Rich(f), "BoxKeyPress", Box(f), New KeyPressEventArgs(c))
+                UI.Call(UI.RichEdit(f), "BoxKeyPress", Box(f), New KeyPressEventArgs(c))
             End If
         Next
     End Sub
 
     Private Shared Function Text(ByVal f As Form1) As String
-        Return UI.Run(Function() Rich(f).Text)
+        Return UI.Run(Function() UI.RichEdit(f).Text)
     End Function
 
     ''' <summary>The font the text box shows at a character.</summary>
@@ -74,7 +70,7 @@ Public Class FormattingTests
         Dim f = NewWindow()
         Try
             UI.Run(Sub()
-                       Dim styles = Rich(f).Document.ParagraphStyles
+                       Dim styles = UI.RichEdit(f).Document.ParagraphStyles
                        ' Word 2010, the default set: Normal in the body font, Heading 1 in the title font
                        Assert.Equal("Calibri", styles("Normal").FontName)
                        Assert.Equal(11.0F, styles("Normal").FontSize)
@@ -83,7 +79,7 @@ Public Class FormattingTests
                        Assert.True(styles("Heading 1").Bold)
                        Assert.Equal(Drawing.Color.FromArgb(255, 54, 95, 145), styles("Heading 1").ForeColor)
                        Assert.Same(styles("Normal"), styles("Heading 1").Parent)
-                       Assert.Same(Rich(f).Document.CharacterStyles("Heading 1 Char"), styles("Heading 1").LinkedStyle)
+                       Assert.Same(UI.RichEdit(f).Document.CharacterStyles("Heading 1 Char"), styles("Heading 1").LinkedStyle)
                        ' 24 points before is 100 document units (1/300 inch)
                        Assert.Equal(100.0F, styles("Heading 1").SpacingBefore)
                    End Sub)
@@ -98,8 +94,8 @@ Public Class FormattingTests
         Try
             Type(f, "plain words")
             UI.Run(Sub()
-                       Rich(f).Document.SelectAll()
-                       Call New DevExpress.XtraRichEdit.Commands.ToggleFontBoldCommand(Rich(f)).Execute()
+                       UI.RichEdit(f).Document.SelectAll()
+                       Call New DevExpress.XtraRichEdit.Commands.ToggleFontBoldCommand(UI.RichEdit(f)).Execute()
                    End Sub)
             Assert.True(FontAt(f, 2).Bold)
             UI.Run(Sub() f.BarButtonItemClearStyle.PerformClick())
@@ -124,7 +120,7 @@ Public Class FormattingTests
                                  End Sub)
             UI.Run(Sub() f.BarButtonItemEditStyle.PerformClick())
             Assert.Equal("Style: Normal", title)
-            Assert.Equal(16.0F, UI.Run(Function() Rich(f).Document.ParagraphStyles("Normal").FontSize))
+            Assert.Equal(16.0F, UI.Run(Function() UI.RichEdit(f).Document.ParagraphStyles("Normal").FontSize))
             Assert.True(FontAt(f, 1).Italic)
             Assert.Equal(16.0F, FontAt(f, 1).SizeInPoints)
         Finally
@@ -151,10 +147,10 @@ Public Class FormattingTests
             UI.Run(Sub() f.BarButtonItemNewStyle.PerformClick())
             ' the edit dialog follows, for the caret paragraph's style
             Assert.Equal("Style: Normal", edited)
-            Dim quote = UI.Run(Function() Rich(f).Document.ParagraphStyles("Quote"))
+            Dim quote = UI.Run(Function() UI.RichEdit(f).Document.ParagraphStyles("Quote"))
             Assert.NotNull(quote)
             Assert.Equal("Quote", quote.Name)
-            Assert.Same(UI.Run(Function() Rich(f).Document.ParagraphStyles("Normal")), quote.Parent)
+            Assert.Same(UI.Run(Function() UI.RichEdit(f).Document.ParagraphStyles("Normal")), quote.Parent)
 
             ' the drop-down lists it; choosing it gives the paragraph the style
             UI.Run(Sub() f.GalleryChangeStyleItem1.PerformClick())
@@ -190,7 +186,7 @@ Public Class FormattingTests
             make("Marked", 0, False)
             make("Aside", 2, False)
             UI.Run(Sub()
-                       Dim doc = Rich(f).Document
+                       Dim doc = UI.RichEdit(f).Document
                        Assert.Same(doc.CharacterStyles("Default Paragraph Font"), doc.CharacterStyles("Marked").Parent)
                        Assert.Null(doc.ParagraphStyles("Marked"))
                        Assert.Same(doc.CharacterStyles("Aside char"), doc.ParagraphStyles("Aside").LinkedStyle)
@@ -201,7 +197,7 @@ Public Class FormattingTests
             make("  ", 1, True)
             make("heading 7", 2, True)
             Assert.Equal(3, UI.Messages.Count - before)
-            UI.Run(Sub() Assert.Null(Rich(f).Document.ParagraphStyles("heading 7")))
+            UI.Run(Sub() Assert.Null(UI.RichEdit(f).Document.ParagraphStyles("heading 7")))
             ' the drop-down lists the paragraph and character styles, not a paragraph style's linked half
             UI.Run(Sub() f.GalleryChangeStyleItem1.PerformClick())
             Dim menu = MenuTexts(CType(UI.Field(f.GalleryDropDownStyles, "menu"), ContextMenuStrip))
@@ -236,7 +232,7 @@ Public Class FormattingTests
             UI.Run(Sub() f.BarButtonItemStyles.PerformClick())
             Assert.Equal({"Calibri/14", "Palatino Linotype/16", "Arial/Times New Roman"}, preview.ToArray)
             UI.Run(Sub()
-                       Dim styles = Rich(f).Document.ParagraphStyles
+                       Dim styles = UI.RichEdit(f).Document.ParagraphStyles
                        Assert.Equal("Palatino Linotype", styles("Normal").FontName)
                        Assert.Equal("Arial", styles("Heading 1").FontName)
                        Assert.Equal(ParagraphAlignmentCenter, styles("Heading 1").Alignment)
@@ -252,7 +248,7 @@ Public Class FormattingTests
                                                 d.ButtonCancel.PerformClick()
                                             End Sub)
             UI.Run(Sub() f.BarButtonItemStyles.PerformClick())
-            Assert.Equal("Palatino Linotype", UI.Run(Function() Rich(f).Document.ParagraphStyles("Normal").FontName))
+            Assert.Equal("Palatino Linotype", UI.Run(Function() UI.RichEdit(f).Document.ParagraphStyles("Normal").FontName))
         Finally
             Settings.DefaultStyleSet = CInt(saved(0))
             Settings.DefaultTitleFont = saved(1)
@@ -268,23 +264,23 @@ Public Class FormattingTests
             Type(f, "zoomed")
             UI.Run(Sub()
                        f.BarButtonItemDraftView.PerformClick()
-                       Assert.Equal(DevExpress.XtraRichEdit.RichEditViewType.Draft, Rich(f).ActiveViewType)
+                       Assert.Equal(DevExpress.XtraRichEdit.RichEditViewType.Draft, UI.RichEdit(f).ActiveViewType)
                        Assert.True(f.BarButtonItemDraftView.Down)
                        Assert.False(f.BarButtonItemPrintView.Down)
                        Assert.Equal("Draft View", f.siStatus.Caption)
                        f.BarEditComboZoom.EditValue = "150%"
-                       Assert.Equal(1.5F, Rich(f).ActiveView.ZoomFactor)
+                       Assert.Equal(1.5F, UI.RichEdit(f).ActiveView.ZoomFactor)
                    End Sub)
             ' the text shows at 150% and keeps its size in the document
             Assert.Equal(16.5F, FontAt(f, 1).SizeInPoints)
             UI.Run(Sub()
-                       Rich(f).ActiveView.ZoomFactor = 0.75F
+                       UI.RichEdit(f).ActiveView.ZoomFactor = 0.75F
                        Assert.Equal("75%", f.BarEditComboZoom.EditValue)
                        ' a view change goes back to 100%
                        f.BarButtonItemSimpleView.PerformClick()
                        Assert.Equal("Simple View", f.siStatus.Caption)
                        Assert.True(f.BarButtonItemSimpleView.Down)
-                       Assert.Equal(1.0F, Rich(f).ActiveView.ZoomFactor)
+                       Assert.Equal(1.0F, UI.RichEdit(f).ActiveView.ZoomFactor)
                        f.BarButtonItemPrintView.PerformClick()
                        Assert.Equal("Page 1 of 1", f.siStatus.Caption)
                    End Sub)

@@ -53,7 +53,7 @@ Public Class ProofingTests
                         Next
                     End Sub)
                 UI.Run(Sub() ed.BarButtonSpellCheck.PerformClick())
-                result = UI.Run(Function() Editor(ed).Text)
+                result = UI.Run(Function() UI.RichEdit(ed).Text)
             End Sub)
         Assert.Equal({"Not in dictionary: sentense > sentence", "Not in dictionary: mispelled > misspelled"}, offered)
         Assert.Equal("This sentence has a misspelled word", result)
@@ -77,11 +77,11 @@ Public Class ProofingTests
                         f.ButtonReplace.PerformClick()
                     End Sub)
                 UI.Run(Sub()
-                           Dim doc = Editor(ed).Document
+                           Dim doc = UI.RichEdit(ed).Document
                            doc.Selection = doc.CreateRange(5, 5)
                            ed.BarButtonThesaurus.PerformClick()
                        End Sub)
-                result = UI.Run(Function() Editor(ed).Text)
+                result = UI.Run(Function() UI.RichEdit(ed).Text)
             End Sub)
         Assert.Contains("<b>1. (adj)</b>", items)
         Assert.Contains("     glad (related term)", items)
@@ -106,11 +106,11 @@ Public Class ProofingTests
                         f.ButtonClose.PerformClick()
                     End Sub)
                 UI.Run(Sub()
-                           Dim doc = Editor(ed).Document
+                           Dim doc = UI.RichEdit(ed).Document
                            doc.Selection = doc.CreateRange(5, 5)
                            ed.BarButtonThesaurus.PerformClick()
                        End Sub)
-                result = UI.Run(Function() Editor(ed).Text)
+                result = UI.Run(Function() UI.RichEdit(ed).Text)
             End Sub)
         Assert.Equal({"No synonyms found"}, items)
         Assert.False(replaceEnabled)
@@ -119,20 +119,16 @@ Public Class ProofingTests
         Assert.Equal("I am qwzxv today", result)
     End Sub
 
-    Private Shared Function Editor(ByVal ed As Form1) As DevExpress.XtraRichEdit.RichEditControl
-        Return CType(UI.Field(ed, "_richEditControl"), DevExpress.XtraRichEdit.RichEditControl)
-    End Function
-
     ' Runs the test with this text in the editor, then puts back the text that was there.
     Private Shared Sub WithText(ByVal ed As Form1, ByVal text As String, ByVal test As Action)
-        Dim before = UI.Run(Function() New Object() {Editor(ed).Text, Editor(ed).Modified})
-        UI.Run(Sub() Editor(ed).Text = text)
+        Dim before = UI.Run(Function() New Object() {UI.RichEdit(ed).Text, UI.RichEdit(ed).Modified})
+        UI.Run(Sub() UI.RichEdit(ed).Text = text)
         Try
             test()
         Finally
             UI.Run(Sub()
-                       Editor(ed).Text = CStr(before(0)).Replace(vbCrLf, vbLf)
-                       Editor(ed).Modified = CBool(before(1))
+                       UI.RichEdit(ed).Text = CStr(before(0)).Replace(vbCrLf, vbLf)
+                       UI.RichEdit(ed).Modified = CBool(before(1))
                    End Sub)
         End Try
     End Sub

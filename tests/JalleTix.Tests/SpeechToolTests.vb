@@ -8,15 +8,11 @@ Public Class SpeechToolTests
         End Get
     End Property
 
-    Private Shared Function Doc(ByVal ed As Form1) As DevExpress.XtraRichEdit.RichEditControl
-        Return CType(UI.Field(ed, "_richEditControl"), DevExpress.XtraRichEdit.RichEditControl)
-    End Function
-
     ''' <summary>Puts text in the editor and selects the part given.</summary>
     Private Shared Sub SetTextAndSelect(ByVal ed As Form1, ByVal text As String, ByVal selected As String)
         UI.Run(Sub()
-                   Dim d = Doc(ed).Document
-                   Doc(ed).Text = text
+                   Dim d = UI.RichEdit(ed).Document
+                   UI.RichEdit(ed).Text = text
                    d.Selection = d.CreateRange(text.IndexOf(selected), selected.Length)
                End Sub)
     End Sub
@@ -127,7 +123,7 @@ Public Class SpeechToolTests
     Public Sub ImportWordsAddsEachLineToTheLexiconAndRemovesThemAgain()
         Dim ed = UI.Editor
         Dim words = {"Zqximport one", "zqximporttwo"}
-        UI.Run(Sub() Doc(ed).Text = words(0) & vbCrLf & vbCrLf & "  " & words(1) & " " & vbCrLf)
+        UI.Run(Sub() UI.RichEdit(ed).Text = words(0) & vbCrLf & vbCrLf & "  " & words(1) & " " & vbCrLf)
         Try
             For Each removing In {False, True}
                 Dim list2 As FormList2 = Nothing

@@ -168,6 +168,11 @@ Public NotInheritable Class UI
         Throw New MissingFieldException(name)
     End Function
 
+    ''' <summary>The editor control of a window (a private field of Form1).</summary>
+    Friend Shared Function RichEdit(ByVal f As Form1) As DevExpress.XtraRichEdit.RichEditControl
+        Return CType(Field(f, "_richEditControl"), DevExpress.XtraRichEdit.RichEditControl)
+    End Function
+
     ''' <summary>Calls a private method (e.g. a handler) of an object as the program would.</summary>
     Public Shared Function [Call](ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
         Dim t = target.GetType

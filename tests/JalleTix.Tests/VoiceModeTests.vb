@@ -4,7 +4,7 @@ Public Class VoiceModeTests
     Implements IDisposable
 
     Private ReadOnly ed As Form1 = UI.Editor
-    Private ReadOnly rich As Object = UI.Field(ed, "_richEditControl")
+    Private ReadOnly rich As DevExpress.XtraRichEdit.RichEditControl = UI.RichEdit(ed)
     Private ReadOnly wasListening As Boolean = UI.Run(Function() ed.BarButtonItemDictation.Down)
     Private ReadOnly showedSetup As Boolean = UI.Run(Function() JalleTix.My.MySettings.Default.ShowInitSpeech)
 
@@ -34,9 +34,8 @@ Public Class VoiceModeTests
     End Sub
 
     Private Sub Say(ParamArray lines() As String)
-        Dim recognizer = UI.Field(ed, "recognizer")
         For Each line In lines
-            UI.Run(Sub() recognizer.EmulateRecognize(line))
+            UI.Run(Sub() ed.recognizer.EmulateRecognize(line))
         Next
     End Sub
 
