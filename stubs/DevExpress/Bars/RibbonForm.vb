@@ -3,28 +3,10 @@ Namespace DevExpress.XtraBars.Ribbon
 
     ''' <summary>A form whose Ribbon docks at the top and StatusBar at the bottom; item shortcuts click their items.</summary>
     Public Class RibbonForm
-        Inherits Form
+        Inherits DevExpress.XtraEditors.XtraForm
 
         Private ribbonValue As RibbonControl
         Private statusBarValue As RibbonStatusBar
-        ' Mono on X without a window manager never activates a window: a form shown without having
-        ' been activated raises Activated just before Shown, as Windows does.
-        Private WasActivated As Boolean
-
-        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-            WasActivated = False
-            MyBase.OnLoad(e)
-        End Sub
-
-        Protected Overrides Sub OnActivated(ByVal e As EventArgs)
-            WasActivated = True
-            MyBase.OnActivated(e)
-        End Sub
-
-        Protected Overrides Sub OnShown(ByVal e As EventArgs)
-            If Not WasActivated Then OnActivated(EventArgs.Empty)
-            MyBase.OnShown(e)
-        End Sub
 
         Public Property AllowFormGlass As DevExpress.Utils.DefaultBoolean
 
@@ -34,12 +16,7 @@ Namespace DevExpress.XtraBars.Ribbon
             End Get
             Set(ByVal value As RibbonControl)
                 ribbonValue = value
-                If value Is Nothing Then Return
-                value.Dock = DockStyle.Top
-                If value.Parent IsNot Me Then
-                    Controls.Add(value)
-                    value.SendToBack()
-                End If
+                Attach(value, DockStyle.Top)
             End Set
         End Property
 
@@ -49,14 +26,18 @@ Namespace DevExpress.XtraBars.Ribbon
             End Get
             Set(ByVal value As RibbonStatusBar)
                 statusBarValue = value
-                If value Is Nothing Then Return
-                value.Dock = DockStyle.Bottom
-                If value.Parent IsNot Me Then
-                    Controls.Add(value)
-                    value.SendToBack()
-                End If
+                Attach(value, DockStyle.Bottom)
             End Set
         End Property
+
+        Private Sub Attach(ByVal bar As Control, ByVal edge As DockStyle)
+            If bar Is Nothing Then Return
+            bar.Dock = edge
+            If bar.Parent IsNot Me Then
+                Controls.Add(bar)
+                bar.SendToBack()
+            End If
+        End Sub
 
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
             If ribbonValue IsNot Nothing AndAlso ribbonValue.ProcessShortcut(keyData) Then Return True
