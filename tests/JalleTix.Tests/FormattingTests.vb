@@ -291,6 +291,32 @@ Public Class FormattingTests
     End Sub
 
     <Fact>
+    Public Sub TheRibbonsRichEditItemsRunTheirCommandsOnTheDocument()
+        Dim f = NewWindow()
+        Try
+            Type(f, "plain words")
+            UI.Run(Sub()
+                       Dim rich = UI.RichEdit(f)
+                       rich.Document.Selection = rich.Document.CreateRange(6, 5)
+                       f.ToggleFontBoldItem1.PerformClick()
+                       f.ToggleParagraphAlignmentCenterItem1.PerformClick()
+                       Assert.Equal(HorizontalAlignment.Center, Box(f).SelectionAlignment)
+                       f.ZoomInItem1.PerformClick()
+                       Assert.Equal(1.1F, rich.ActiveView.ZoomFactor)
+                       Assert.Equal("110%", f.BarEditComboZoom.EditValue)
+                   End Sub)
+            Assert.True(FontAt(f, 7).Bold)
+            Assert.False(FontAt(f, 2).Bold)
+            ' the quick access toolbar's Undo takes back the last change, the centring
+            UI.Run(Sub() f.UndoItem1.PerformClick())
+            Assert.Equal(HorizontalAlignment.Left, UI.Run(Function() Box(f).SelectionAlignment))
+            Assert.True(FontAt(f, 7).Bold)
+        Finally
+            CloseUnsaved(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheSkinsGalleryListsSkinsAndChoosingOneKeepsItsName()
         Dim ed = UI.Editor
         Dim before = DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName

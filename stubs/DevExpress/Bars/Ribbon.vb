@@ -481,8 +481,10 @@ Namespace DevExpress.XtraBars.Ribbon
                 x = view.Right + 1
             Next
             content.Size = New Size(x, 92)
-            scroll.Visible = x > Width
-            If scroll.Visible Then
+            ' Visible reads False until the form is shown, so the test is kept in a local.
+            Dim needed As Boolean = x > Width
+            scroll.Visible = needed
+            If needed Then
                 scroll.Maximum = x
                 scroll.LargeChange = Math.Max(1, Width)
                 scroll.SmallChange = 40

@@ -184,8 +184,13 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
     End Class
 
+    ''' <summary>A combo box listing the installed fonts by name.</summary>
     Public Class RepositoryItemFontEdit
         Inherits RepositoryItemComboBox
+
+        Public Sub New()
+            Items.AddRange(FontFamily.Families.Select(Function(f) f.Name).OrderBy(Function(name) name).Cast(Of Object)().ToArray())
+        End Sub
     End Class
 
     Public Class RepositoryItemMRUEdit

@@ -1,9 +1,13 @@
 ' Stand-in for DevExpress XtraRichEdit design-time editors (font size, border line style/weight, outline weight) and the border model.
 Namespace DevExpress.XtraRichEdit.Design
 
-    ''' <summary>The font size combo of the rich edit ribbon.</summary>
+    ''' <summary>The font size combo of the rich edit ribbon: it lists the usual sizes.</summary>
     Public Class RepositoryItemRichEditFontSizeEdit
         Inherits DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+
+        Public Sub New()
+            Items.AddRange(DevExpress.XtraRichEdit.Commands.IncreaseFontSizeCommand.sizes.Cast(Of Object)().ToArray())
+        End Sub
 
         Public Property Control As DevExpress.XtraRichEdit.RichEditControl
     End Class

@@ -271,7 +271,7 @@ Namespace DevExpress.XtraRichEdit.Commands
     ''' <summary>Steps each run's font size to the next size of the usual list.</summary>
     Public Class IncreaseFontSizeCommand
         Inherits RichEditCommand
-        Private Shared ReadOnly sizes As Single() = {8, 9, 10, 11, 12, 14, 16, 18, 20, 22, 24, 26, 28, 36, 48, 72}
+        Friend Shared ReadOnly sizes As Single() = {8, 9, 10, 11, 12, 14, 16, 18, 20, 22, 24, 26, 28, 36, 48, 72}
         Public Sub New(ByVal control As RichEditControl)
             MyBase.New(control)
         End Sub

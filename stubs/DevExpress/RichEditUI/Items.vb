@@ -1,4 +1,4 @@
-' Stand-in for DevExpress XtraRichEdit.UI: the rich-edit ribbon items (plain: they show and do nothing of their own, except the style gallery).
+' Stand-in for DevExpress XtraRichEdit.UI: the rich-edit ribbon items (the bar controller links the clipboard, font, paragraph, view and print items to the editor; the others show and do nothing of their own).
 Namespace DevExpress.XtraRichEdit.UI
 
     Public Class AddParagraphsToTableOfContentItem

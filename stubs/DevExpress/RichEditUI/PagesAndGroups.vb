@@ -1,7 +1,8 @@
-' Stand-in for DevExpress XtraRichEdit.UI: the rich-edit ribbon pages, groups, contextual categories and the bar controller (it gives the style gallery its editor).
+' Stand-in for DevExpress XtraRichEdit.UI: the rich-edit ribbon pages, groups, contextual categories and the bar controller (it links the items to the editor).
 Namespace DevExpress.XtraRichEdit.UI
 
-    ''' <summary>Links the rich-edit bar items to the editor; here it only holds them.</summary>
+    ''' <summary>Links the rich-edit bar items to the editor: the clipboard, font, paragraph, view and print
+    ''' items run their command on Control when clicked; the other items stay plain.</summary>
     Public Class RichEditBarController
         Inherits Component
         Implements ISupportInitialize
@@ -9,14 +10,93 @@ Namespace DevExpress.XtraRichEdit.UI
         Public ReadOnly Property BarItems As New List(Of DevExpress.XtraBars.BarItem)
         Public Property Control As DevExpress.XtraRichEdit.RichEditControl
 
+        ''' <summary>True while the font boxes show the selection's font (no change to apply then).</summary>
+        Private showing As Boolean
+
+        ''' <summary>What a click on each working item does to the editor.</summary>
+        Private Shared ReadOnly actions As New Dictionary(Of Type, Action(Of RichEditControl)) From {
+            {GetType(CutItem), Sub(c) c.Cut()},
+            {GetType(CopyItem), Sub(c) c.Copy()},
+            {GetType(PasteItem), Sub(c) c.Paste()},
+            {GetType(UndoItem), Sub(c) c.Undo()},
+            {GetType(RedoItem), Sub(c) c.Redo()},
+            {GetType(ToggleFontBoldItem), Sub(c) Call New Commands.ToggleFontBoldCommand(c).Execute()},
+            {GetType(ToggleFontItalicItem), Sub(c) Call New Commands.ToggleFontItalicCommand(c).Execute()},
+            {GetType(ToggleFontUnderlineItem), Sub(c) Call New Commands.ToggleFontUnderlineCommand(c).Execute()},
+            {GetType(ToggleFontDoubleUnderlineItem), Sub(c) Call New Commands.ToggleFontDoubleUnderlineCommand(c).Execute()},
+            {GetType(ToggleFontStrikeoutItem), Sub(c) Call New Commands.ToggleFontStrikeoutCommand(c).Execute()},
+            {GetType(ToggleFontDoubleStrikeoutItem), Sub(c) Call New Commands.ToggleFontDoubleStrikeoutCommand(c).Execute()},
+            {GetType(ToggleFontSuperscriptItem), Sub(c) Call New Commands.ToggleFontSuperscriptCommand(c).Execute()},
+            {GetType(ToggleFontSubscriptItem), Sub(c) Call New Commands.ToggleFontSubscriptCommand(c).Execute()},
+            {GetType(FontSizeIncreaseItem), Sub(c) Call New Commands.IncreaseFontSizeCommand(c).Execute()},
+            {GetType(FontSizeDecreaseItem), Sub(c) Call New Commands.DecreaseFontSizeCommand(c).Execute()},
+            {GetType(ClearFormattingItem), Sub(c) Call New Commands.ClearFormattingCommand(c).Execute()},
+            {GetType(MakeTextUpperCaseItem), Sub(c) Call New Commands.MakeTextUpperCaseCommand(c).Execute()},
+            {GetType(MakeTextLowerCaseItem), Sub(c) Call New Commands.MakeTextLowerCaseCommand(c).Execute()},
+            {GetType(ToggleTextCaseItem), Sub(c) Call New Commands.ToggleTextCaseCommand(c).Execute()},
+            {GetType(ToggleParagraphAlignmentLeftItem), Sub(c) Call New Commands.ToggleParagraphAlignmentLeftCommand(c).Execute()},
+            {GetType(ToggleParagraphAlignmentCenterItem), Sub(c) Call New Commands.ToggleParagraphAlignmentCenterCommand(c).Execute()},
+            {GetType(ToggleParagraphAlignmentRightItem), Sub(c) Call New Commands.ToggleParagraphAlignmentRightCommand(c).Execute()},
+            {GetType(ToggleParagraphAlignmentJustifyItem), Sub(c) Call New Commands.ToggleParagraphAlignmentJustifyCommand(c).Execute()},
+            {GetType(ToggleBulletedListItem), Sub(c) Call New Commands.ToggleBulletedListCommand(c).Execute()},
+            {GetType(ToggleNumberingListItem), Sub(c) Call New Commands.ToggleSimpleNumberingListCommand(c).Execute()},
+            {GetType(ToggleMultiLevelListItem), Sub(c) Call New Commands.ToggleMultiLevelListCommand(c).Execute()},
+            {GetType(IncreaseIndentItem), Sub(c) Call New Commands.IncrementIndentCommand(c).Execute()},
+            {GetType(DecreaseIndentItem), Sub(c) Call New Commands.DecrementIndentCommand(c).Execute()},
+            {GetType(SwitchToSimpleViewItem), Sub(c) c.ActiveViewType = RichEditViewType.Simple},
+            {GetType(SwitchToDraftViewItem), Sub(c) c.ActiveViewType = RichEditViewType.Draft},
+            {GetType(SwitchToPrintLayoutViewItem), Sub(c) c.ActiveViewType = RichEditViewType.PrintLayout},
+            {GetType(ZoomInItem), Sub(c) c.ActiveView.ZoomFactor += 0.1F},
+            {GetType(ZoomOutItem), Sub(c) c.ActiveView.ZoomFactor -= 0.1F},
+            {GetType(PrintItem), Sub(c) c.ShowPrintDialog()},
+            {GetType(QuickPrintItem), Sub(c) c.ShowPrintDialog()},
+            {GetType(PrintPreviewItem), Sub(c) c.ShowPrintPreview()}}
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
-        ''' <summary>The style gallery works on the controller's editor.</summary>
+        ''' <summary>Hands the items the controller's editor: the style gallery and the font boxes work on it, the others run their action.</summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            For Each item As DevExpress.XtraBars.BarItem In BarItems
+                Dim action As Action(Of RichEditControl) = Nothing
+                If actions.TryGetValue(item.GetType(), action) Then AddHandler item.ItemClick, Sub(sender, e) If Control IsNot Nothing Then action(Control)
+            Next
             For Each item As GalleryChangeStyleItem In BarItems.OfType(Of GalleryChangeStyleItem)()
                 item.Control = Control
             Next
+            If Control Is Nothing Then Return
+            For Each item As ChangeFontNameItem In BarItems.OfType(Of ChangeFontNameItem)()
+                LinkFontBox(item, Function(run) run.FontName, Sub(run, value) run.FontName = value.ToString().Trim())
+            Next
+            For Each item As ChangeFontSizeItem In BarItems.OfType(Of ChangeFontSizeItem)()
+                LinkFontBox(item, Function(run) run.FontSize, Sub(run, value) run.FontSize = If(Val(value) > 0, CSng(Math.Min(1638, Val(value))), run.FontSize))
+            Next
+        End Sub
+
+        ''' <summary>A font box shows the selection's value and sets the one chosen (or typed) on the selection,
+        ''' or on what is typed next when nothing is selected.</summary>
+        Private Sub LinkFontBox(ByVal item As DevExpress.XtraBars.BarEditItem, ByVal read As Func(Of TextRun, Object), ByVal apply As Action(Of TextRun, Object))
+            Dim show As EventHandler = Sub(sender, e)
+                                           showing = True
+                                           item.EditValue = read(If(Control.SelLength > 0, Control.FormatAt(Control.Box.SelectionStart), Control.InsertionFormat()))
+                                           showing = False
+                                       End Sub
+            AddHandler Control.SelectionChanged, show
+            AddHandler Control.ContentChanged, show
+            AddHandler item.EditValueChanged, Sub(sender, e)
+                                                  Dim value As Object = item.EditValue
+                                                  If showing OrElse value Is Nothing OrElse value.ToString().Trim() = "" Then Return
+                                                  If Control.SelLength = 0 Then
+                                                      Dim format As TextRun = Control.InsertionFormat()
+                                                      apply(format, value)
+                                                      Control.SetPendingFormat(format)
+                                                  Else
+                                                      Control.ChangeRuns(Control.Box.SelectionStart, Control.SelLength, Function(run)
+                                                                                                                            apply(run, value)
+                                                                                                                            Return run
+                                                                                                                        End Function)
+                                                  End If
+                                              End Sub
         End Sub
     End Class
 
