@@ -289,16 +289,7 @@ Namespace DevExpress.XtraRichEdit.Commands
             Return If(smaller.Length > 0, smaller.Last(), Math.Max(1, size - 1))
         End Function
         Public Overrides Sub Execute()
-            If SelectionLength = 0 Then
-                Dim format As TextRun = Editor.InsertionFormat()
-                format.FontSize = NextSize(format.FontSize)
-                Editor.SetPendingFormat(format)
-                Return
-            End If
-            Editor.ChangeRuns(SelectionStart, SelectionLength, Function(run)
-                                                                   run.FontSize = NextSize(run.FontSize)
-                                                                   Return run
-                                                               End Function)
+            Editor.FormatSelection(Sub(run) run.FontSize = NextSize(run.FontSize))
         End Sub
     End Class
 

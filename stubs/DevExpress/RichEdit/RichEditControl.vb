@@ -362,6 +362,20 @@ Namespace DevExpress.XtraRichEdit
             pendingOffset = CaretOffset
         End Sub
 
+        ''' <summary>Changes the formatting of the selection's runs, or of what is typed next at the caret when nothing is selected.</summary>
+        Friend Sub FormatSelection(ByVal change As Action(Of TextRun))
+            If SelLength = 0 Then
+                Dim format As TextRun = InsertionFormat()
+                change(format)
+                SetPendingFormat(format)
+                Return
+            End If
+            ChangeRuns(Box.SelectionStart, SelLength, Function(run)
+                                                          change(run)
+                                                          Return run
+                                                      End Function)
+        End Sub
+
         ''' <summary>The runs of a range, read from the RTF that Mono writes for it.</summary>
         Friend Function ReadRuns(ByVal start As Integer, ByVal length As Integer) As List(Of TextRun)
             Dim runs As New List(Of TextRun)

@@ -12,6 +12,8 @@ Namespace DevExpress.XtraRichEdit.UI
 
         ''' <summary>True while the font boxes show the selection's font (no change to apply then).</summary>
         Private showing As Boolean
+        ''' <summary>The font boxes, each with how it reads its value from a run.</summary>
+        Private ReadOnly fontBoxes As New Dictionary(Of DevExpress.XtraBars.BarEditItem, Func(Of TextRun, Object))
 
         ''' <summary>What a click on each working item does to the editor.</summary>
         Private Shared ReadOnly actions As New Dictionary(Of Type, Action(Of RichEditControl)) From {
@@ -71,31 +73,29 @@ Namespace DevExpress.XtraRichEdit.UI
             For Each item As ChangeFontSizeItem In BarItems.OfType(Of ChangeFontSizeItem)()
                 LinkFontBox(item, Function(run) run.FontSize, Sub(run, value) run.FontSize = If(Val(value) > 0, CSng(Math.Min(1638, Val(value))), run.FontSize))
             Next
+            If fontBoxes.Count = 0 Then Return
+            AddHandler Control.SelectionChanged, AddressOf ShowFont
+            AddHandler Control.ContentChanged, AddressOf ShowFont
+        End Sub
+
+        ''' <summary>Shows the font of the selection (or of the caret) in the font boxes, read once for all of them.</summary>
+        Private Sub ShowFont(ByVal sender As Object, ByVal e As EventArgs)
+            Dim run As TextRun = If(Control.SelLength > 0, Control.FormatAt(Control.Box.SelectionStart), Control.InsertionFormat())
+            showing = True
+            For Each box As KeyValuePair(Of DevExpress.XtraBars.BarEditItem, Func(Of TextRun, Object)) In fontBoxes
+                box.Key.EditValue = box.Value(run)
+            Next
+            showing = False
         End Sub
 
         ''' <summary>A font box shows the selection's value and sets the one chosen (or typed) on the selection,
         ''' or on what is typed next when nothing is selected.</summary>
         Private Sub LinkFontBox(ByVal item As DevExpress.XtraBars.BarEditItem, ByVal read As Func(Of TextRun, Object), ByVal apply As Action(Of TextRun, Object))
-            Dim show As EventHandler = Sub(sender, e)
-                                           showing = True
-                                           item.EditValue = read(If(Control.SelLength > 0, Control.FormatAt(Control.Box.SelectionStart), Control.InsertionFormat()))
-                                           showing = False
-                                       End Sub
-            AddHandler Control.SelectionChanged, show
-            AddHandler Control.ContentChanged, show
+            fontBoxes.Add(item, read)
             AddHandler item.EditValueChanged, Sub(sender, e)
                                                   Dim value As Object = item.EditValue
                                                   If showing OrElse value Is Nothing OrElse value.ToString().Trim() = "" Then Return
-                                                  If Control.SelLength = 0 Then
-                                                      Dim format As TextRun = Control.InsertionFormat()
-                                                      apply(format, value)
-                                                      Control.SetPendingFormat(format)
-                                                  Else
-                                                      Control.ChangeRuns(Control.Box.SelectionStart, Control.SelLength, Function(run)
-                                                                                                                            apply(run, value)
-                                                                                                                            Return run
-                                                                                                                        End Function)
-                                                  End If
+                                                  Control.FormatSelection(Sub(run) apply(run, value))
                                               End Sub
         End Sub
     End Class
