@@ -41,10 +41,10 @@ Public Class SpeechToolTests
         End While
     End Sub
 
-    ''' <summary>Clicks an item whose handler opens a modal dialog, without waiting for it.</summary>
-    Private Shared Sub Post(ByVal ed As Form1, ByVal action As Action)
-        UI.Run(Sub() ed.BeginInvoke(action))
-    End Sub
+    ''' <summary>Clicks an item whose handler opens a modal dialog, without waiting for it (the result tells when it returned).</summary>
+    Private Shared Function Post(ByVal ed As Form1, ByVal action As Action) As IAsyncResult
+        Return UI.Run(Function() ed.BeginInvoke(action))
+    End Function
 
     ''' <summary>Turns Dictation on through its button (set-up dialog skipped), runs the action, turns it off.</summary>
     Private Shared Sub WithDictation(ByVal ed As Form1, ByVal action As Action)
@@ -130,7 +130,7 @@ Public Class SpeechToolTests
                 Dim before = UI.Messages.Count
                 UI.WhenShown(Of FormList1)(Sub(f) f.ButtonContinue.PerformClick())
                 UI.WhenShown(Of FormList2)(Sub(f) list2 = f)
-                Post(ed, Sub() ed.BarButtonItemWordList.PerformClick())
+                Dim click = Post(ed, Sub() ed.BarButtonItemWordList.PerformClick())
                 WaitFor(Function() list2 IsNot Nothing, "FormList2 shown")
                 UI.Run(Sub()
                            Assert.Equal(words, list2.ListBoxControl1.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToArray)
@@ -138,7 +138,7 @@ Public Class SpeechToolTests
                            list2.ButtonImport.PerformClick()
                            Assert.Equal(2, list2.ProgressBarControl1.Position)
                        End Sub)
-                WaitFor(Function() Not list2.Visible, "FormList2 closed")
+                WaitFor(Function() click.IsCompleted, "FormList2 closed and the click returned")
                 Assert.Equal({"Speech Dictionary: The Speech Dictionary has been updated."}, UI.Messages.Skip(before).ToArray)
                 Assert.Equal(Not removing, words.All(Function(w) LexiconWords.Contains(w)))
             Next

@@ -28,6 +28,13 @@ Public NotInheritable Class UI
         End Get
     End Property
 
+    <Runtime.InteropServices.DllImport("libX11.so.6")>
+    Private Shared Function XInitThreads() As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libX11.so.6")>
+    Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
+    End Function
+
     Public Shared Sub Start()
         If uiThread IsNot Nothing Then Return
         Dim ready As New Threading.ManualResetEvent(False)
@@ -36,6 +43,13 @@ Public NotInheritable Class UI
                 Try
                     Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
                     AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
+                    ' Now and then the first connection to the X server fails, and Mono's WinForms
+                    ' driver makes only one try: connect here until it works, and stay connected.
+                    XInitThreads()
+                    Dim displayWait = Now.AddSeconds(10)
+                    While XOpenDisplay(IntPtr.Zero) = IntPtr.Zero AndAlso Now < displayWait
+                        Threading.Thread.Sleep(200)
+                    End While
                     marshal = New Control
                     marshal.CreateControl()
                     Dim handle = marshal.Handle
@@ -125,6 +139,7 @@ Public NotInheritable Class UI
     ''' <summary>Runs code on the UI thread and hands back its result or its exception.</summary>
     Public Shared Function Run(Of T)(ByVal f As Func(Of T)) As T
         Start()
+        If marshal Is Nothing Then Throw New Exception("the program did not start: " & String.Join(vbLf, Errors))
         Dim result As T
         Dim failure As Exception = Nothing
         Dim ar = marshal.BeginInvoke(New MethodInvoker(
