@@ -35,7 +35,11 @@ Public NotInheritable Class UI
     Private Shared Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
     End Function
 
+    ''' <summary>Why the program did not start, handed to every later test.</summary>
+    Private Shared startFailure As Exception
+
     Public Shared Sub Start()
+        If startFailure IsNot Nothing Then Throw startFailure
         If uiThread IsNot Nothing Then Return
         Dim ready As New Threading.ManualResetEvent(False)
         uiThread = New Threading.Thread(
@@ -88,7 +92,10 @@ Public NotInheritable Class UI
         uiThread.SetApartmentState(Threading.ApartmentState.STA)
         uiThread.IsBackground = True
         uiThread.Start()
-        If Not ready.WaitOne(120000) OrElse Errors.Count > 0 Then Throw New Exception("the program did not start: " & String.Join(vbLf, Errors) & String.Join(vbLf, Messages) & " last seen " & seen & " now " & Now.ToString("HH:mm:ss.fff"))
+        If Not ready.WaitOne(120000) OrElse Errors.Count > 0 Then
+            startFailure = New Exception("the program did not start: " & String.Join(vbLf, Errors) & String.Join(vbLf, Messages) & " last seen " & seen & " now " & Now.ToString("HH:mm:ss.fff"))
+            Throw startFailure
+        End If
     End Sub
 
     Private Shared ReadOnly handlers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
@@ -139,7 +146,6 @@ Public NotInheritable Class UI
     ''' <summary>Runs code on the UI thread and hands back its result or its exception.</summary>
     Public Shared Function Run(Of T)(ByVal f As Func(Of T)) As T
         Start()
-        If marshal Is Nothing Then Throw New Exception("the program did not start: " & String.Join(vbLf, Errors))
         Dim result As T
         Dim failure As Exception = Nothing
         Dim ar = marshal.BeginInvoke(New MethodInvoker(
