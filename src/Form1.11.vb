@@ -378,7 +378,7 @@ Partial Public Class Form1
                     text = text & w.Text.ToString
                 Next
 
-                Replace(text, "\\spell", "\")
+                text = Replace(text, "\\spell", "\")
             End If
 
             If text <> "" Then
