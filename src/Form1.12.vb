@@ -160,7 +160,7 @@ Partial Public Class Form1
             Else
                 'Those latest examples regarded a prior selection. Some examples below regard a verbal description of a range - not necessarily the previously Selected text.
 
-                If (strSelTypeEntered = "that" And LastSpoken = "") Or (RecEventArgsCopy.Result.Words.Count = 1) Then
+                If (strSelTypeEntered = "that" And LastSpoken = "") Or (RecEventArgsCopy.Result.Words.Count = intCommandNumTypes) Then
                     ' A bare command with no usable selection, or "that" with nothing spoken yet,
                     ' acts on the word at the caret.
                     booProcessed = SelectThisWord(strCommand, True)
@@ -373,11 +373,11 @@ Partial Public Class Form1
                         ' the user being asked to repeat.
                         GoTo End_of_GetCapsBoth
                     End If
-                    If RecEventArgsCopy.Result.Words.Count > 3 Then
+                    If RecEventArgsCopy.Result.Words.Count > 2 + intCommandNumTypes Then
                         ' For example, "delete the word strings" leaves strText as "the word
-                        ' strings", and the target becomes "strings". More than three words
-                        ' guarantees something follows "word".
-                        If LCase(RecEventArgsCopy.Result.Words(1).Text.ToString) = "the" And LCase(RecEventArgsCopy.Result.Words(2).Text.ToString) = "word" Then
+                        ' strings", and the target becomes "strings". More than two words after
+                        ' the command guarantees something follows "word".
+                        If LCase(RecEventArgsCopy.Result.Words(intCommandNumTypes).Text.ToString) = "the" And LCase(RecEventArgsCopy.Result.Words(intCommandNumTypes + 1).Text.ToString) = "word" Then
                             '*** Ex 20: "Delete The word Strings", "Select the word strings".
                             '*** Ex 21: "Make word strings into word results"
 
@@ -385,7 +385,7 @@ Partial Public Class Form1
                             booProcessed = SelectTheString(strCommand, strTempText)
 
                             GoTo End_of_GetCapsBoth
-                        ElseIf LCase(RecEventArgsCopy.Result.Words(1).Text.ToString) = "the" And LCase(RecEventArgsCopy.Result.Words(2).Text.ToString) = "words" Then
+                        ElseIf LCase(RecEventArgsCopy.Result.Words(intCommandNumTypes).Text.ToString) = "the" And LCase(RecEventArgsCopy.Result.Words(intCommandNumTypes + 1).Text.ToString) = "words" Then
                             strTempText = Replace(LCase(strText), "the words ", "", 1, 1)
 
                             booProcessed = SelectTheString(strCommand, strTempText)
