@@ -129,7 +129,7 @@ Partial Public Class Form1
 
         'Third: If neither SearchString nor Alternates were found then try Homophones
         If foundone = False Then
-            GetRecognizedText(ss)
+            GetRecognizedText(SearchString)
             ' EmEventArgsCopy is read right after GetRecognizedText and must hold a result by
             ' then.
             For Each Rhom As System.Speech.Recognition.RecognizedPhrase In EmEventArgsCopy.Result.Homophones
