@@ -696,7 +696,7 @@ Partial Public Class Form1
                     End If
                 End If
 
-                If result.Match.Position.ToInt > 0 Then
+                If result.Match.Position.ToInt >= 0 Then
                     PossLastOfSelectedText = result.Match.Position.ToInt
 
                 End If
