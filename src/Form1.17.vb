@@ -347,7 +347,7 @@ Partial Public Class Form1
         Dim result As IRegexSearchResult = _
           richEditControl.Document.StartSearch(SearchString, searchRange)
         'Find the end of the sentence
-        CheckPosition = FoundStart
+        CheckPosition = FoundStart - 1
         Do
             If result.FindNext() Then
                 SentenceEnd = result.Match.Position.ToInt
