@@ -194,6 +194,9 @@ Partial Public Class Form1
                 End If
                 If myregex.Match.Position.ToInt > 0 Then
                     SelStart = myregex.Match.Position.ToInt
+                ElseIf OldStart - PrevLoc <= 1 Then
+                    CharStart = 0
+                    WordCount = TotalWords
                 End If
 
             Else
@@ -328,6 +331,9 @@ Partial Public Class Form1
                 End If
                 If myregex.Match.Position.ToInt > 0 Then
                     SelStart = myregex.Match.Position.ToInt
+                ElseIf OldStart - PrevLoc <= 1 Then
+                    CharStart = 0
+                    WordCount = TotalWords
                 End If
             Else
                 CharStart = 0
@@ -386,9 +392,12 @@ Partial Public Class Form1
 
             ' Moving one character right and then backspacing removes the character after the
             ' caret, acting as a forward delete.
+            Dim caretBefore As Integer = Me.richEditControl.Document.CaretPosition.ToInt()
             nextCharacterCommand.Execute()
-            deleteCommand = New BackSpaceKeyCommand(Me.richEditControl)
-            deleteCommand.Execute()
+            If Me.richEditControl.Document.CaretPosition.ToInt() > caretBefore Then
+                deleteCommand = New BackSpaceKeyCommand(Me.richEditControl)
+                deleteCommand.Execute()
+            End If
         End If
         Me.richEditControl.ScrollToCaret()
         Return True
