@@ -165,7 +165,7 @@ Partial Public Class Form1
         ' Only the first dropped file is checked.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             Dim paths() As String = e.Data.GetData(DataFormats.FileDrop)
-            Dim path As String = paths(0)
+            Dim path As String = LCase(paths(0))
             If Strings.Right(path, 4) = ".rtf" Or Strings.Right(path, 4) = ".txt" Or Strings.Right(path, 4) = ".htm" Or Strings.Right(path, 5) = ".html" Or Strings.Right(path, 4) = ".mht" Or Strings.Right(path, 5) = ".docx" Or Strings.Right(path, 4) = ".odt" Or Strings.Right(path, 4) = ".xml" Or Strings.Right(path, 5) = ".epub" Or Strings.Right(path, 4) = ".doc" Then
                 ' The control's own drop handling is turned off so it does not insert the file
                 ' itself. DragDrop reads this setting to tell that a loadable file was detected.
