@@ -195,7 +195,7 @@ Partial Public Class Form1
         Dim bits() As String = Split(path, "\")
         ' This strips the file name to leave the folder. For example, "C:\docs\a.rtf" gives
         ' "C:\docs\".
-        Dim root As String = Replace(path, bits(UBound(bits)), "")
+        Dim root As String = path.Substring(0, path.Length - bits(UBound(bits)).Length)
         FormLaunch.DefaultLoadPath = root
         DoLoadCommand(path, False)
         ' This is restored so later drops of text are handled normally.

@@ -258,7 +258,7 @@ Partial Public Class Form1
             Dim splitstring As String() = Split(fileDialog.FileName, "\")
             ' Strips the file name and keeps the folder with its trailing backslash. C:\Docs\a.rtf
             ' gives C:\Docs\.
-            FormLaunch.DefaultLoadPath = Replace(fileDialog.FileName, splitstring(UBound(splitstring)), "")
+            FormLaunch.DefaultLoadPath = fileDialog.FileName.Substring(0, fileDialog.FileName.Length - splitstring(UBound(splitstring)).Length)
             DoLoadCommand(fileDialog.FileName, False)
         End If
 
@@ -276,7 +276,7 @@ Partial Public Class Form1
             ' The code takes paths apart at "\", so a "/" path from the dialog is given in that form.
             fileDialog.FileName = Replace(fileDialog.FileName, "/", "\")
             Dim splitstring As String() = Split(fileDialog.FileName, "\")
-            FormLaunch.DefaultLoadPath = Replace(fileDialog.FileName, splitstring(UBound(splitstring)), "")
+            FormLaunch.DefaultLoadPath = fileDialog.FileName.Substring(0, fileDialog.FileName.Length - splitstring(UBound(splitstring)).Length)
             DoLoadCommand(fileDialog.FileName, False)
         End If
     End Sub
@@ -289,7 +289,7 @@ Partial Public Class Form1
 
         Dim splitstring As String() = Split(openfilename, "\")
         FormLaunch.InsertNewMRUFiles(openfilename)
-        FormLaunch.InsertNewMRUFolders(Replace(openfilename, "\" & splitstring(UBound(splitstring)), ""))
+        FormLaunch.InsertNewMRUFolders(openfilename.Substring(0, openfilename.Length - splitstring(UBound(splitstring)).Length - 1))
 
         ' A window that already holds a loaded document or unsaved edits is not reused. The file
         ' name, copy flag and window geometry go to the new window through the shared FormLaunch
@@ -331,7 +331,7 @@ Partial Public Class Form1
                 End If
                 Dim splitstring2 As String() = Split(openfilename, "\")
                 ' The path keeps its trailing backslash, matching DefaultLoadPath.
-                ThisInstanceFilePath = Replace(openfilename, splitstring2(UBound(splitstring2)), "")
+                ThisInstanceFilePath = openfilename.Substring(0, openfilename.Length - splitstring2(UBound(splitstring2)).Length)
                 ThisInstanceFileName = splitstring2(UBound(splitstring2))
             Catch ex As Exception
                 MessageBox.Show("Error opening file. " & ex.Message, "JalleTix", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -271,11 +271,11 @@ Partial Public Class Form1
                 ' becomes "C:\Docs" without one.
                 Dim MySplit() As String = Split(SaveDialog.FileName, "\")
                 'get new settings
-                FormLaunch.DefaultLoadPath = Replace(SaveDialog.FileName, MySplit(UBound(MySplit)), "")
-                ThisInstanceFilePath = Replace(SaveDialog.FileName, MySplit(UBound(MySplit)), "")
+                FormLaunch.DefaultLoadPath = SaveDialog.FileName.Substring(0, SaveDialog.FileName.Length - MySplit(UBound(MySplit)).Length)
+                ThisInstanceFilePath = SaveDialog.FileName.Substring(0, SaveDialog.FileName.Length - MySplit(UBound(MySplit)).Length)
                 ThisInstanceFileName = MySplit(UBound(MySplit))
                 FormLaunch.InsertNewMRUFiles(SaveDialog.FileName)
-                FormLaunch.InsertNewMRUFolders(Replace(SaveDialog.FileName, "\" & MySplit(UBound(MySplit)), ""))
+                FormLaunch.InsertNewMRUFolders(SaveDialog.FileName.Substring(0, SaveDialog.FileName.Length - MySplit(UBound(MySplit)).Length - 1))
                 SetDefaultName()
             Catch ex As Exception
                 MessageBox.Show("Error saving file. " & ex.Message, "JalleTix", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -89,7 +89,7 @@ Partial Public Class Form1
             ' The last piece after a backslash is the file name, and the rest is the folder. For
             ' example, "C:\Docs\a.rtf" gives the path "C:\Docs\" and the name "a.rtf".
             Dim FileNameParts() As String = Split(FormLaunch.fname, "\")
-            ThisInstanceFilePath = Replace(FormLaunch.fname, FileNameParts(UBound(FileNameParts)), "")
+            ThisInstanceFilePath = FormLaunch.fname.Substring(0, FormLaunch.fname.Length - FileNameParts(UBound(FileNameParts)).Length)
             ThisInstanceFileName = FileNameParts(UBound(FileNameParts))
             Try
                 ' Names ending in ".xml" are loaded as OpenXml. Every other name is passed to the
