@@ -268,7 +268,7 @@ Partial Class Form1
         '
         Me.RepositoryItemZoomTrackBar1.AllowFocused = False
         Me.RepositoryItemZoomTrackBar1.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
-        Me.RepositoryItemZoomTrackBar1.Maximum = 3
+        Me.RepositoryItemZoomTrackBar1.Maximum = 9
         Me.RepositoryItemZoomTrackBar1.Middle = 5
         Me.RepositoryItemZoomTrackBar1.Minimum = 1
         Me.RepositoryItemZoomTrackBar1.Name = "RepositoryItemZoomTrackBar1"
