@@ -155,7 +155,10 @@ Partial Public Class Form1
         Dim ImageFlipped As Image = ImageCollection3.Images.Item(1)
 
         SplitContainerControl1.Panel1.SuspendLayout()
+        Dim oldLabels(SplitContainerControl1.Panel1.Controls.Count - 1) As Control
+        SplitContainerControl1.Panel1.Controls.CopyTo(oldLabels, 0)
         SplitContainerControl1.Panel1.Controls.Clear()
+        BeginInvoke(New Action(Of Control())(AddressOf DisposeLabels), New Object() {oldLabels})
 
         Dim Spacer As Boolean = False
         ' Pass 0 adds unpinned entries and pass 1 adds pinned ones, so the pinned entries end up
@@ -167,9 +170,9 @@ Partial Public Class Form1
                 Dim itemString As String = item.ToString()
 
                 ' Each entry must be "path,flag" with a flag CBool accepts, such as
-                ' "C:\Docs\a.rtf,True". A comma inside the path or a missing flag breaks the split
-                ' and the CBool call.
-                Dim sitems() As String = itemString.Split(","c)
+                ' "C:\Docs\a.rtf,True". The flag is taken after the last comma. A missing flag
+                ' breaks the split and the CBool call.
+                Dim sitems() As String = {itemString.Substring(0, itemString.LastIndexOf(","c)), itemString.Substring(itemString.LastIndexOf(","c) + 1)}
                 Dim sfile() As String = Split(sitems(0), "\")
 
                 ' Spacer ends pass 0 true only if some entry is pinned, so the separator line is
@@ -276,6 +279,12 @@ Partial Public Class Form1
 
     End Sub
 
+    Private Sub DisposeLabels(ByVal oldLabels As Control())
+        For Each c As Control In oldLabels
+            c.Dispose()
+        Next
+    End Sub
+
     ''' <summary>
     ''' Same layout and two-pass pin ordering as DrawMRULabels, built from FormLaunch.MRUFolders
     ''' into the second panel with folder handlers.
@@ -286,7 +295,10 @@ Partial Public Class Form1
         Dim ImageFlipped As Image = ImageCollection3.Images.Item(1)
 
         SplitContainerControl1.Panel2.SuspendLayout()
+        Dim oldLabels(SplitContainerControl1.Panel2.Controls.Count - 1) As Control
+        SplitContainerControl1.Panel2.Controls.CopyTo(oldLabels, 0)
         SplitContainerControl1.Panel2.Controls.Clear()
+        BeginInvoke(New Action(Of Control())(AddressOf DisposeLabels), New Object() {oldLabels})
 
         Dim Spacer As Boolean = False
         For k As Integer = 0 To 1
@@ -296,7 +308,7 @@ Partial Public Class Form1
                 Dim itemString As String = item.ToString()
 
                 ' Entries follow the same "path,flag" format as the file list.
-                Dim sitems() As String = itemString.Split(","c)
+                Dim sitems() As String = {itemString.Substring(0, itemString.LastIndexOf(","c)), itemString.Substring(itemString.LastIndexOf(","c) + 1)}
                 Dim sfile() As String = Split(sitems(0), "\")
 
                 If k = 0 And CBool(sitems(1)) = True Then Spacer = True

@@ -402,7 +402,8 @@ Public Class FormLaunch
 
             'Changed this to fix a bug that was getting reset to False each check
             Dim cs As String = recfilename.ToString()
-            Dim RecentFileDetails() As String = cs.Split(",")
+            ' Split at the last comma only: the flag follows it, and a comma in the path stays in the path.
+            Dim RecentFileDetails() As String = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
             tFilename = RecentFileDetails(0)
             If tFilename = newfile Then
                 If RecentFileDetails.Length > 1 Then
@@ -431,7 +432,7 @@ Public Class FormLaunch
 
             'Changed this to fix a bug that was getting reset to False each check
             Dim cs As String = recfolder.ToString()
-            Dim RecentFolderDetails() As String = cs.Split(",")
+            Dim RecentFolderDetails() As String = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
             tFolder = RecentFolderDetails(0)
             If tFolder = newfolder Then
                 If RecentFolderDetails.Length > 1 Then
@@ -458,7 +459,7 @@ Public Class FormLaunch
         ' changes.
         For i = 0 To MRUFiles.Count - 1
             Dim cs As String = MRUFiles(i).ToString()
-            tRecentFileDetails = cs.Split(",")
+            tRecentFileDetails = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
             tFilename = tRecentFileDetails(0)
             If tFilename = filename Then
                 MRUFiles(i) = filename + "," + checkstate.ToString
@@ -477,7 +478,7 @@ Public Class FormLaunch
 
         For i = 0 To MRUFolders.Count - 1
             Dim cs As String = MRUFolders(i).ToString()
-            tRecentFolderDetails = cs.Split(",")
+            tRecentFolderDetails = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
             tFoldername = tRecentFolderDetails(0)
             If tFoldername = foldername Then
                 MRUFolders(i) = foldername + "," + checkstate.ToString
@@ -496,7 +497,7 @@ Public Class FormLaunch
 
         For i = 0 To MRUFiles.Count - 1
             Dim cs As String = MRUFiles(i).ToString()
-            tRecentFileDetails = cs.Split(",")
+            tRecentFileDetails = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
             tFilename = tRecentFileDetails(0)
             If tFilename = filename Then
                 ' Exit For is required after RemoveAt, because the loop bound was fixed before the
@@ -526,7 +527,7 @@ Public Class FormLaunch
 
         For i = 0 To MRUFolders.Count - 1
             Dim cs As String = MRUFolders(i).ToString()
-            tRecentFileDetails = cs.Split(",")
+            tRecentFileDetails = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
             tFilename = tRecentFileDetails(0)
             If tFilename = filename Then
                 MRUFolders.RemoveAt(i)
