@@ -361,6 +361,7 @@ Partial Public Class Form1
             Catch
                 BarEditItemSpeechInfo.EditValue = "Dictation is not available..."
                 BarButtonItemDictation.LargeGlyph = Me.ribbonImageCollectionLarge.Images(11)
+                BarButtonItemDictation.Down = False
                 NowListening = False
                 Result = MessageBox.Show("Speech Recognition is not available." _
                                          & vbCrLf & vbCrLf & "Plugging in a microphone and restarting the program may correct the problem.", _
