@@ -285,7 +285,8 @@ Partial Public Class Form1
                     If Trim(line) <> "" Then outputFile.WriteLine(Trim(line))
                 Next
             End Using
-        Catch
+        Catch ex As Exception
+            MessageBox.Show("The Block List could not be saved. " & ex.Message, "Block List Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -361,6 +362,11 @@ Partial Public Class Form1
                 BlockedWordsGrammar.Name = "BlockedWords"
                 BlockedWordsGrammar.Enabled = True
                 recognizer.RequestRecognizerUpdate()
+                Dim loadedGrammars(recognizer.Grammars.Count - 1) As Grammar
+                recognizer.Grammars.CopyTo(loadedGrammars, 0)
+                For Each g As Grammar In loadedGrammars
+                    If g.Name = "BlockedWords" Then recognizer.UnloadGrammar(g)
+                Next
                 'Add blockedwordsgrammar to grammar list for checking tokens spoken
                 recognizer.LoadGrammar(BlockedWordsGrammar)
             End If

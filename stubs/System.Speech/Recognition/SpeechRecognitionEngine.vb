@@ -48,6 +48,11 @@ Namespace System.Speech.Recognition
             loadedGrammars.Add(grammar)
         End Sub
 
+        Public Sub UnloadGrammar(ByVal grammar As Grammar)
+            CheckDisposed()
+            If Not loadedGrammars.Remove(grammar) Then Throw New ArgumentException("The grammar is not loaded in this recognizer.")
+        End Sub
+
         ''' <summary>Grammar changes take effect at once here, so there is nothing to wait for.</summary>
         Public Sub RequestRecognizerUpdate()
             CheckDisposed()
