@@ -131,9 +131,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BarEditComboZoom_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles BarEditComboZoom.EditValueChanged
-        ' EditValue must be an integer followed by one trailing character, e.g. "150%" gives 150
-        ' and a zoom factor of 1.5. An empty or non-numeric value throws here.
-        richEditControl.ActiveView.ZoomFactor = CInt(Strings.Left(BarEditComboZoom.EditValue, Len(BarEditComboZoom.EditValue) - 1)) / 100
+        ' EditValue is an integer with an optional trailing percent sign, e.g. "150%" gives 150
+        ' and a zoom factor of 1.5. An empty or non-numeric value is ignored here.
+        Dim zoomValue As Integer
+        If Integer.TryParse(Convert.ToString(BarEditComboZoom.EditValue).Trim().TrimEnd("%"c).Trim(), zoomValue) Then
+            richEditControl.ActiveView.ZoomFactor = zoomValue / 100
+        End If
     End Sub
     Private Sub richEditControl_ZoomChanged(ByVal sender As Object, ByVal e As EventArgs) Handles richEditControl.ZoomChanged
         ' Setting EditValue below raises EditValueChanged, which sets the zoom again from the
