@@ -32,7 +32,8 @@ Public Class FormAddWord
         ' Late-bound SAPI voice, created anew on each click.
         sap = CreateObject("Sapi.Spvoice")
         If SelectedWordPron <> "" Then
-            sap.speak(SelectedWordPron)
+            ' Wrap the phonemes in a SAPI pron tag and pass SVSFIsXML (8) so they are spoken as phonemes.
+            sap.speak("<pron sym=""" & SelectedWordPron & """/>", 8)
         Else
             sap.speak(TextEditSelectedWord.Text)
         End If
