@@ -60,8 +60,12 @@ Public Class FormBlockedList
     Private Sub ButtonOK_Click(sender As Object, e As EventArgs) Handles ButtonOK.Click
         Dim BlockListFile As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\JalleTix\blocklist.txt"
         If DirtyFlag Then
-            ' The shared list is cleared before writing, so if the file write throws it keeps only
-            ' the words added before the error.
+            ' The shared list is cleared before writing; if the file write throws, the earlier
+            ' words are put back and the form stays open.
+            Dim oldWords As New List(Of String)
+            For Each w In FormLaunch.BlockList
+                oldWords.Add(w)
+            Next
             FormLaunch.BlockList.Clear()
 
             Try
@@ -74,8 +78,14 @@ Public Class FormBlockedList
                     Next
                 End Using
 
-            Catch
-                'there was an error writing the file, but we'll do nothing about it
+            Catch ex As Exception
+                'there was an error writing the file, so keep the earlier list and the form open
+                FormLaunch.BlockList.Clear()
+                For Each w In oldWords
+                    FormLaunch.BlockList.Add(w)
+                Next
+                MessageBox.Show("The blocked list could not be saved: " & ex.Message, "Save Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
         End If
 
