@@ -350,9 +350,8 @@ Public Class FormSpeechCheck
                 ' The folder existing is enough to count as training started, even if it is empty.
                 SpTrainingStarted = True
                 Dim SpTrainingFiles = IO.Directory.GetFiles(SpTrainingPath)
-                ' UBound is one less than the file count, and an empty folder gives -1. The check
-                ' against 20 therefore needs 21 files.
-                SpVoiceTrainingFiles = UBound(SpTrainingFiles)
+                ' This is the number of files in the folder, and an empty folder gives 0.
+                SpVoiceTrainingFiles = SpTrainingFiles.Length
             End If
         Finally
 
@@ -630,6 +629,10 @@ Public Class FormSpeechCheck
         End If
     End Sub
 
+
+    Private Sub FormSpeechCheck_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        CloseSpeechEngine()
+    End Sub
 
     Private Sub CloseSpeechEngine()
         If RecoInitialized = True Then
