@@ -111,7 +111,7 @@ Partial Class FormSpeechSetup
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(367, 443)
+        Me.ClientSize = New System.Drawing.Size(367, 478)
         Me.Controls.Add(Me.ButtonTest)
         Me.Controls.Add(Me.LabelControl3)
         Me.Controls.Add(Me.LabelControl2)
