@@ -491,7 +491,7 @@ ShowText:
     Private Sub HScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
         ' The bar is the source of the new position here, so UpdateScrollBarValue is not called
         ' back.
-        Dim Start As Integer = HScrollBar1.Value
+        Dim Start As Integer = e.NewValue
 
         If WordLength < 12 Then
             LeftMostDisplayNo = 1
