@@ -61,8 +61,8 @@ Public Class FormStyleSets
 
     Private Sub InitCustomFonts()
         ' These fonts only take effect once the custom-fonts option is chosen.
-        FontEditTitle.SelectedItem = "Calibri"
-        FontEditBody.SelectedItem = "Cambria"
+        FontEditTitle.SelectedItem = "Cambria"
+        FontEditBody.SelectedItem = "Calibri"
     End Sub
 
     Private Sub InitUseAsDefault()
@@ -187,9 +187,9 @@ Public Class FormStyleSets
                 ' on it.
                 myPsi.Name = styleName
 
-                If baseStyle <> "" And baseStyle <> "Nothing" Then
-                    ' A non-empty linked-style cell always creates and adds a new character style
-                    ' with that name, replacing the lookup result above.
+                If baseStyle <> "" And baseStyle <> "Nothing" And myCsi Is Nothing Then
+                    ' A non-empty linked-style cell creates and adds a new character style with
+                    ' that name when the lookup above found none.
                     myCsi = RichEditControl.Document.CharacterStyles.CreateNew()
                     myCsi.Name = baseStyle
                     ' add it to the character styles collection
@@ -204,7 +204,7 @@ Public Class FormStyleSets
                 End If
 
                 ' This is the same row as baseStyle, so LinkedStyle is set only when the character
-                ' style was just created above.
+                ' style was found or created above.
                 index = index + 1
                 If showtypes(index) <> "" And showtypes(index) <> "Nothing" Then
                     myPsi.LinkedStyle = myCsi
