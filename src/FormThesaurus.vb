@@ -221,7 +221,7 @@ Public Class FormThesaurus
         ReplacementWord = TextBoxReplacement.Text
         Me.Close()
     End Sub
-    Private Sub TextBoxReplacement_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxReplacement.KeyPress
+    Private Sub TextBoxReplacement_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxReplacement.TextChanged
         'Handle a manually-edited replacement
 
         If TextBoxReplacement.Text = "" Then
