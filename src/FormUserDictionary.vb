@@ -41,7 +41,7 @@ Public Class FormUserDictionary
                         If Pronunciation.PartOfSpeech = 61440 Then
                             Const strBlock As String = " (BLOCKED)"
                             strWord = strWord & strBlock
-                            Me.ListBoxWordList.Items.Add("<b>" & strWord & "</b>")
+                            Me.ListBoxWordList.Items.Add(strWord)
                         Else
                             strWord = strWord & " (" & Pronunciation.Symbolic & ")"
                             Me.ListBoxWordList.Items.Add(strWord)
