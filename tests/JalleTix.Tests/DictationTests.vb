@@ -179,6 +179,15 @@ Public Class DictationTests
         Assert.Equal("", Selected())
         Say("delete last 4 characters")
         Assert.Equal("two Three four", Text())
+        Say("delete")
+        Assert.Equal("two Three four", Text())
+        ' blank lines at the top end a backward count there
+        Doc(vbLf & vbLf & "one two", 9)
+        Say("select last 3 words")
+        Assert.Equal(vbLf & vbLf & "one two", Selected())
+        Doc(vbLf & vbLf, 2)
+        Say("select last word")
+        Assert.Equal(vbLf, Selected())
     End Sub
 
     ' "select <words>" takes the match nearest the caret; "that" is the phrase dictated last.
@@ -219,6 +228,9 @@ Public Class DictationTests
         Assert.Equal("Third three", Selected())
         Say("select last 2 sentences")
         Assert.Equal("Second two. Third three", Selected())
+        Doc(vbLf & "First one.", 3)
+        Say("select last sentence")
+        Assert.Equal("", Selected())
         Doc("para one" & vbLf & "para two" & vbLf & "para three", 0)
         Say("select last paragraph")
         Assert.Equal("", Selected())

@@ -248,6 +248,13 @@ Public Class DocumentTests
                    f.BarButtonbvRemoveFolder.PerformClick()
                End Sub)
         Assert.Equal({two}, labels())
+        ' a comma in a folder's path stays in the path
+        Dim comma = folder & "\three, four"
+        UI.Run(Sub() UI.Launch.InsertNewMRUFolders(comma))
+        UI.Call(f, "DrawMRUFolderLabels")
+        Assert.Equal({comma, two}, labels())
+        UI.Run(Sub() panel.Controls.OfType(Of DevExpress.XtraBars.Ribbon.AppMenuFileLabel).First(Function(l) CStr(l.Tag) = comma).Checked = True)
+        Assert.Contains(comma & ",True", UI.Run(Function() UI.Launch.MRUFolders.Cast(Of String).ToList))
     End Sub
 
     <Fact>

@@ -268,6 +268,9 @@ Public Class FormattingTests
                        Assert.True(f.BarButtonItemDraftView.Down)
                        Assert.False(f.BarButtonItemPrintView.Down)
                        Assert.Equal("Draft View", f.siStatus.Caption)
+                       f.BarEditComboZoom.EditValue = "200"
+                       Assert.Equal(2.0F, UI.RichEdit(f).ActiveView.ZoomFactor)
+                       f.BarEditComboZoom.EditValue = ""
                        f.BarEditComboZoom.EditValue = "150%"
                        Assert.Equal(1.5F, UI.RichEdit(f).ActiveView.ZoomFactor)
                    End Sub)
