@@ -1,5 +1,5 @@
-' Dictation and voice editing through Form1's recognizer (issue 14), and the grammar files that
-' Form1 loads (issue 9). XMLGrammarSpellIt.xml and XMLGrammarTest.xml are loaded by FormSpellIt
+' Dictation and voice editing through Form1's recognizer, and the grammar files that
+' Form1 loads. XMLGrammarSpellIt.xml and XMLGrammarTest.xml are loaded by FormSpellIt
 ' and FormSpeechCheck and are tested through those forms.
 Public Class DictationTests
     Implements IDisposable

@@ -1,5 +1,6 @@
-' The document jobs (notes/jobs.md B1-B11, C1-C2) through Form1's own handlers. Open dialogs are
-' passed by the path that follows them (DoLoadCommand); Save As has none, so its dialog is answered.
+' The document jobs (new, open, save, print, backups, recent files and places) through Form1's own
+' handlers. Open dialogs are passed by the path that follows them (DoLoadCommand); Save As has none,
+' so its dialog is answered.
 Public Class DocumentTests
     Implements IDisposable
 

@@ -1,4 +1,4 @@
-' Speech tools and options (issue 16): read aloud, lexicon, word-list import, speech set-up and
+' Speech tools and options: read aloud, lexicon, word-list import, speech set-up and
 ' check, options, block list, help/videos/about, each through the editor window's own items.
 Public Class SpeechToolTests
 

@@ -1,4 +1,4 @@
-' Voice modes (issue 15): typing mode, the Spell It dialog, correction with alternates and
+' Voice modes: typing mode, the Spell It dialog, correction with alternates and
 ' "What can I say?", spoken to the first editor's recognizer after its Dictation button is on.
 Public Class VoiceModeTests
     Implements IDisposable
