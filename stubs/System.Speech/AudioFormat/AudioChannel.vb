@@ -1,4 +1,4 @@
-' Stand-in for System.Speech AudioFormat: the namespace is only imported by src/ (Form1.7.vb, Form1.16.vb); this one enum makes it exist.
+' Stand-in for System.Speech AudioFormat: the namespace is only imported by src/ (Form1.ToolsAndDictation.vb, Form1.SelectParagraphsAndSentences.vb); this one enum makes it exist.
 Namespace System.Speech.AudioFormat
 
     Public Enum AudioChannel
