@@ -5,7 +5,7 @@ Imports System.IO
 Partial Public Class Form1
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub SaveStylesToFilesWithSmiles()
+    Private Sub SaveStylesToFile()
 
         ' The file is overwritten on each save. The folder under My Documents must already exist,
         ' or StreamWriter throws.

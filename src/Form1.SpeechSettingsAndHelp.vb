@@ -119,7 +119,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BarButtonItemSpeechTest_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemSpeechTest.ItemClick
-        SaveStylesToFilesWithSmiles()
+        SaveStylesToFile()
     End Sub
 
     Private Sub recognizer_SpeechHypothesized(ByVal sender As Object, ByVal e As System.Speech.Recognition.SpeechHypothesizedEventArgs)
