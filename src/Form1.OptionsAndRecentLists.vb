@@ -155,8 +155,7 @@ Partial Public Class Form1
         Dim ImageFlipped As Image = ImageCollection3.Images.Item(1)
 
         SplitContainerControl1.Panel1.SuspendLayout()
-        Dim oldLabels(SplitContainerControl1.Panel1.Controls.Count - 1) As Control
-        SplitContainerControl1.Panel1.Controls.CopyTo(oldLabels, 0)
+        Dim oldLabels = SplitContainerControl1.Panel1.Controls.Cast(Of Control).ToArray()
         SplitContainerControl1.Panel1.Controls.Clear()
         BeginInvoke(New Action(Of Control())(AddressOf DisposeLabels), New Object() {oldLabels})
 
@@ -172,7 +171,7 @@ Partial Public Class Form1
                 ' Each entry must be "path,flag" with a flag CBool accepts, such as
                 ' "C:\Docs\a.rtf,True". The flag is taken after the last comma. A missing flag
                 ' breaks the split and the CBool call.
-                Dim sitems() As String = {itemString.Substring(0, itemString.LastIndexOf(","c)), itemString.Substring(itemString.LastIndexOf(","c) + 1)}
+                Dim sitems() As String = System.Text.RegularExpressions.Regex.Split(itemString, ",(?=[^,]*$)")
                 Dim sfile() As String = Split(sitems(0), "\")
 
                 ' Spacer ends pass 0 true only if some entry is pinned, so the separator line is
@@ -295,8 +294,7 @@ Partial Public Class Form1
         Dim ImageFlipped As Image = ImageCollection3.Images.Item(1)
 
         SplitContainerControl1.Panel2.SuspendLayout()
-        Dim oldLabels(SplitContainerControl1.Panel2.Controls.Count - 1) As Control
-        SplitContainerControl1.Panel2.Controls.CopyTo(oldLabels, 0)
+        Dim oldLabels = SplitContainerControl1.Panel2.Controls.Cast(Of Control).ToArray()
         SplitContainerControl1.Panel2.Controls.Clear()
         BeginInvoke(New Action(Of Control())(AddressOf DisposeLabels), New Object() {oldLabels})
 
@@ -308,7 +306,7 @@ Partial Public Class Form1
                 Dim itemString As String = item.ToString()
 
                 ' Entries follow the same "path,flag" format as the file list.
-                Dim sitems() As String = {itemString.Substring(0, itemString.LastIndexOf(","c)), itemString.Substring(itemString.LastIndexOf(","c) + 1)}
+                Dim sitems() As String = System.Text.RegularExpressions.Regex.Split(itemString, ",(?=[^,]*$)")
                 Dim sfile() As String = Split(sitems(0), "\")
 
                 If k = 0 And CBool(sitems(1)) = True Then Spacer = True

@@ -362,9 +362,7 @@ Partial Public Class Form1
                 BlockedWordsGrammar.Name = "BlockedWords"
                 BlockedWordsGrammar.Enabled = True
                 recognizer.RequestRecognizerUpdate()
-                Dim loadedGrammars(recognizer.Grammars.Count - 1) As Grammar
-                recognizer.Grammars.CopyTo(loadedGrammars, 0)
-                For Each g As Grammar In loadedGrammars
+                For Each g As Grammar In recognizer.Grammars.ToList()
                     If g.Name = "BlockedWords" Then recognizer.UnloadGrammar(g)
                 Next
                 'Add blockedwordsgrammar to grammar list for checking tokens spoken
