@@ -171,7 +171,7 @@ Partial Public Class Form1
                 ' Each entry must be "path,flag" with a flag CBool accepts, such as
                 ' "C:\Docs\a.rtf,True". The flag is taken after the last comma. A missing flag
                 ' breaks the split and the CBool call.
-                Dim sitems() As String = System.Text.RegularExpressions.Regex.Split(itemString, ",(?=[^,]*$)")
+                Dim sitems() As String = FormLaunch.SplitRecentEntry(itemString)
                 Dim sfile() As String = Split(sitems(0), "\")
 
                 ' Spacer ends pass 0 true only if some entry is pinned, so the separator line is
@@ -306,7 +306,7 @@ Partial Public Class Form1
                 Dim itemString As String = item.ToString()
 
                 ' Entries follow the same "path,flag" format as the file list.
-                Dim sitems() As String = System.Text.RegularExpressions.Regex.Split(itemString, ",(?=[^,]*$)")
+                Dim sitems() As String = FormLaunch.SplitRecentEntry(itemString)
                 Dim sfile() As String = Split(sitems(0), "\")
 
                 If k = 0 And CBool(sitems(1)) = True Then Spacer = True

@@ -392,6 +392,14 @@ Public Class FormLaunch
     ''' moved to the end with its flag kept; a new path gets False. The most recent item is
     ''' therefore always last.
     ''' </summary>
+    ''' <summary>
+    ''' Splits a recent-list entry, "path,flag", at its last comma only: the flag follows it, and a
+    ''' comma in the path stays in the path. An entry with no comma gives the path alone.
+    ''' </summary>
+    Friend Shared Function SplitRecentEntry(ByVal entry As String) As String()
+        Return System.Text.RegularExpressions.Regex.Split(entry, ",(?=[^,]*$)")
+    End Function
+
     Friend Sub InsertNewMRUFiles(ByVal newfile As String)
 
         'remove duplicate item if any, default to false checkstate for the file..only one that has true in single doc mode
@@ -402,8 +410,7 @@ Public Class FormLaunch
 
             'Changed this to fix a bug that was getting reset to False each check
             Dim cs As String = recfilename.ToString()
-            ' Split at the last comma only: the flag follows it, and a comma in the path stays in the path.
-            Dim RecentFileDetails() As String = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
+            Dim RecentFileDetails() As String = SplitRecentEntry(cs)
             tFilename = RecentFileDetails(0)
             If tFilename = newfile Then
                 If RecentFileDetails.Length > 1 Then
@@ -432,7 +439,7 @@ Public Class FormLaunch
 
             'Changed this to fix a bug that was getting reset to False each check
             Dim cs As String = recfolder.ToString()
-            Dim RecentFolderDetails() As String = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
+            Dim RecentFolderDetails() As String = SplitRecentEntry(cs)
             tFolder = RecentFolderDetails(0)
             If tFolder = newfolder Then
                 If RecentFolderDetails.Length > 1 Then
@@ -459,7 +466,7 @@ Public Class FormLaunch
         ' changes.
         For i = 0 To MRUFiles.Count - 1
             Dim cs As String = MRUFiles(i).ToString()
-            tRecentFileDetails = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
+            tRecentFileDetails = SplitRecentEntry(cs)
             tFilename = tRecentFileDetails(0)
             If tFilename = filename Then
                 MRUFiles(i) = filename + "," + checkstate.ToString
@@ -478,7 +485,7 @@ Public Class FormLaunch
 
         For i = 0 To MRUFolders.Count - 1
             Dim cs As String = MRUFolders(i).ToString()
-            tRecentFolderDetails = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
+            tRecentFolderDetails = SplitRecentEntry(cs)
             tFoldername = tRecentFolderDetails(0)
             If tFoldername = foldername Then
                 MRUFolders(i) = foldername + "," + checkstate.ToString
@@ -497,7 +504,7 @@ Public Class FormLaunch
 
         For i = 0 To MRUFiles.Count - 1
             Dim cs As String = MRUFiles(i).ToString()
-            tRecentFileDetails = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
+            tRecentFileDetails = SplitRecentEntry(cs)
             tFilename = tRecentFileDetails(0)
             If tFilename = filename Then
                 ' Exit For is required after RemoveAt, because the loop bound was fixed before the
@@ -527,7 +534,7 @@ Public Class FormLaunch
 
         For i = 0 To MRUFolders.Count - 1
             Dim cs As String = MRUFolders(i).ToString()
-            tRecentFileDetails = System.Text.RegularExpressions.Regex.Split(cs, ",(?=[^,]*$)")
+            tRecentFileDetails = SplitRecentEntry(cs)
             tFilename = tRecentFileDetails(0)
             If tFilename = filename Then
                 MRUFolders.RemoveAt(i)
